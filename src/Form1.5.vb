@@ -1,0 +1,231 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Public v2 As [Decimal]
+    ''' <summary>
+    ''' Parses text such as "12.34" by hand, using only "." as the decimal separator. The integer
+    ''' part is taken before the first dot, and every later character counts as a fractional digit.
+    ''' Besides returning the value, it stores it in v2.
+    ''' </summary>
+    Public Function TextVChislo(ByVal qw As String)
+        Dim text3, Schet, Shch, znak, dts As [Decimal]
+        Dim ss As String = ""
+        Schet = 0
+        Shch = 0
+        znak = 0
+        dts = 1
+        While (Schet < Len(qw))
+            Schet = Schet + 1
+            If (Mid(qw, Schet, 1) <> "."c) Then
+                ss = ss & Mid(qw, Schet, 1)
+            Else
+                Shch = Int(ss)
+                ss = ""
+                While (Schet < Len(qw))
+                    Schet = Schet + 1
+                    ' Each fractional character scales by ten, so leading zeros survive. For
+                    ' "1.05", ss is "05", Int gives 5 and dts is 100, so the value is 1 + 5/100 =
+                    ' 1.05.
+                    dts = dts * 10
+                    ss = ss & Mid(qw, Schet, 1)
+                End While
+            End If
+        End While
+        znak = Int(ss)
+        ' For "12.34", Shch is 12, znak is 34 and dts is 100, giving 12.34. Without a dot, dts
+        ' stays 1 and the whole text is the integer.
+        znak = Shch + (znak / dts)
+        v2 = znak
+        text3 = v2
+        Return text3
+    End Function
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Dim sb As Integer
+        sb = CInt(MsgBox("Вы уверены, что хотите выйти?", vbQuestion + vbYesNo))
+        ' End stops the program at once, so FormClosing handlers and the normal form shutdown do
+        ' not run.
+        If (sb = vbYes) Then
+            End
+        End If
+    End Sub
+    ''' <summary>
+    ''' Each branch total adds v1 once for every CallFunction stage ahead of zsMax. If a stage is
+    ''' added or removed, the v1 multiplier must change with it. x1..x5 index Gruppu and zsMax
+    ''' directly, and the zp column is the index minus one.
+    ''' </summary>
+    Public Function Formula51(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
+        Dim text3 As [Decimal] = 0
+        text3 = CallFunction(5) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + v1
+        ' Vrem is seeded from the first branch rather than zero, so the maximum is right even if
+        ' every total is negative. It is a shared field that keeps the result after the call.
+        Vrem = text3
+        text3 = CallFunction(5) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(5) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(5) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(5) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        ' Rows of zp that a formula does not write keep values from any earlier formula call.
+        zpRez(1, 0) = Vrem
+        zp(4, x1 - 1) = Len(Gruppu(x1))
+        zp(4, x2 - 1) = Len(Gruppu(x2))
+        zp(4, x3 - 1) = Len(Gruppu(x3))
+        zp(4, x4 - 1) = Len(Gruppu(x4))
+        zp(4, x5 - 1) = Len(Gruppu(x5))
+        zp(3, x1 - 1) = 5
+        zp(3, x2 - 1) = 5
+        zp(3, x3 - 1) = 5
+        zp(3, x4 - 1) = 5
+        zp(3, x5 - 1) = 5
+        ' Column 0 is also the column for index 1, so this later write takes precedence over any
+        ' branch at index 1.
+        zp(2, 0) = 5
+        Return Vrem
+    End Function
+    Public Function Formula52(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
+        Dim text3 As [Decimal] = 0
+        text3 = CallFunction(2) + CallFunction(4) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 2 * v1
+        Vrem = text3
+        text3 = CallFunction(2) + CallFunction(4) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(4) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(4) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        ' The fifth branch passes through one stage fewer than the others, so it adds v1 only
+        ' once.
+        text3 = CallFunction(2) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        zpRez(1, 0) = Vrem
+        zp(4, x1 - 1) = Len(Gruppu(x1))
+        zp(4, x2 - 1) = Len(Gruppu(x2))
+        zp(4, x3 - 1) = Len(Gruppu(x3))
+        zp(4, x4 - 1) = Len(Gruppu(x4))
+        zp(4, x5 - 1) = Len(Gruppu(x5))
+        zp(3, x1 - 1) = 4
+        zp(3, x2 - 1) = 4
+        zp(3, x3 - 1) = 4
+        zp(3, x4 - 1) = 4
+        zp(3, x5 - 1) = 1
+        zp(2, x1 - 1) = 2.4
+        zp(2, x2 - 1) = 2.4
+        zp(2, x3 - 1) = 2.4
+        zp(2, x4 - 1) = 2.4
+        zp(2, x5 - 1) = 2
+        zp(1, 0) = 2
+        Return Vrem
+    End Function
+    Public Function Formula53(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
+        Dim text3 As [Decimal] = 0
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(3) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 3 * v1
+        Vrem = text3
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(3) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 3 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(3) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 3 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(2) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(1) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        zpRez(1, 0) = Vrem
+        zp(4, x1 - 1) = Len(Gruppu(x1))
+        zp(4, x2 - 1) = Len(Gruppu(x2))
+        zp(4, x3 - 1) = Len(Gruppu(x3))
+        zp(4, x4 - 1) = Len(Gruppu(x4))
+        zp(4, x5 - 1) = Len(Gruppu(x5))
+        zp(3, x1 - 1) = 3
+        zp(3, x2 - 1) = 3
+        zp(3, x3 - 1) = 3
+        zp(3, x4 - 1) = 1
+        zp(3, x5 - 1) = 1
+        zp(2, x1 - 1) = 2.3
+        zp(2, x2 - 1) = 2.3
+        zp(2, x3 - 1) = 2.3
+        zp(2, x4 - 1) = 2
+        zp(2, x5 - 1) = 1
+        zp(1, x1 - 1) = 2.2
+        zp(1, x2 - 1) = 2.2
+        zp(1, x3 - 1) = 2.2
+        zp(1, x4 - 1) = 2.2
+        zp(1, x5 - 1) = 1
+        ' This is written after the per-branch row 1 values, so it overrides a branch whose index
+        ' is 1.
+        zp(1, 0) = 2
+        Return Vrem
+    End Function
+    Public Function Formula54(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
+        Dim text3 As [Decimal] = 0
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 4 * v1
+        Vrem = text3
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 4 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 3 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(2) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        zpRez(1, 0) = Vrem
+        zp(4, x1 - 1) = Len(Gruppu(x1))
+        zp(4, x2 - 1) = Len(Gruppu(x2))
+        zp(4, x3 - 1) = Len(Gruppu(x3))
+        zp(4, x4 - 1) = Len(Gruppu(x4))
+        zp(4, x5 - 1) = Len(Gruppu(x5))
+        zp(3, x1 - 1) = 2
+        zp(3, x2 - 1) = 2
+        zp(3, x3 - 1) = 1
+        zp(3, x4 - 1) = 1
+        zp(3, x5 - 1) = 1
+        zp(2, x1 - 1) = 2.2
+        zp(2, x2 - 1) = 2.2
+        zp(2, x3 - 1) = 2
+        zp(2, x4 - 1) = 1
+        zp(2, x5 - 1) = 1
+        zp(1, x1 - 1) = 2.2
+        zp(1, x2 - 1) = 2.2
+        zp(1, x3 - 1) = 2.2
+        zp(1, x4 - 1) = 2
+        zp(1, x5 - 1) = 1
+        zp(0, x1 - 1) = 2.2
+        zp(0, x2 - 1) = 2.2
+        zp(0, x3 - 1) = 2.2
+        zp(0, x4 - 1) = 2.2
+        zp(0, x5 - 1) = 1
+
+        Return Vrem
+    End Function
+End Class
