@@ -4,10 +4,10 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public v, v1, Vrem As Decimal
-    Public Svobodnue(), zMax(), zMin(), z(,), zx() As Decimal
-    Public Gruppu() As String
-    Public zs(), zsMax(), zsMin(), zn, zsn As Decimal
-    Public zp(,), zpRez(,) As Decimal
+    Public Svobodnue(10), zMax(10), zMin(10), z(10, 1), zx(10) As Decimal
+    Public Gruppu(5) As String
+    Public zs(10), zsMax(10), zsMin(10), zn, zsn As Decimal
+    Public zp(4, 4), zpRez(4, 4) As Decimal
     Public zpRezult, zpRezVrem, zpRezFormulaVrem As Decimal
 
     Friend WithEvents TextBox12 As System.Windows.Forms.TextBox
