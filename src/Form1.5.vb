@@ -228,4 +228,185 @@ Partial Public Class Form1
 
         Return Vrem
     End Function
+    ''' <summary>
+    ''' The tree is a 1x3 root; one port feeds a 1x3 to x1, x2, x3, and x4, x5 hang on the root.
+    ''' </summary>
+    Public Function Formula55(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
+        Dim text3 As [Decimal] = 0
+        text3 = CallFunction(3) + CallFunction(3) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 2 * v1
+        Vrem = text3
+        text3 = CallFunction(3) + CallFunction(3) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(3) + CallFunction(3) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(3) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(3) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        zpRez(1, 0) = Vrem
+        zp(4, x1 - 1) = Len(Gruppu(x1))
+        zp(4, x2 - 1) = Len(Gruppu(x2))
+        zp(4, x3 - 1) = Len(Gruppu(x3))
+        zp(4, x4 - 1) = Len(Gruppu(x4))
+        zp(4, x5 - 1) = Len(Gruppu(x5))
+        zp(3, x1 - 1) = 3
+        zp(3, x2 - 1) = 3
+        zp(3, x3 - 1) = 3
+        zp(3, x4 - 1) = 1
+        zp(3, x5 - 1) = 1
+        zp(2, x1 - 1) = 3.3
+        zp(2, x2 - 1) = 3.3
+        zp(2, x3 - 1) = 3.3
+        zp(2, x4 - 1) = 3
+        zp(2, x5 - 1) = 3
+        zp(1, 0) = 3
+        Return Vrem
+    End Function
+    ''' <summary>
+    ''' The tree is a 1x3 root; two ports feed a 1x2 each, to x1, x2 and to x3, x4, and x5 hangs on
+    ''' the root.
+    ''' </summary>
+    Public Function Formula56(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
+        Dim text3 As [Decimal] = 0
+        text3 = CallFunction(3) + CallFunction(2) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 2 * v1
+        Vrem = text3
+        text3 = CallFunction(3) + CallFunction(2) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(3) + CallFunction(2) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(3) + CallFunction(2) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(3) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        zpRez(1, 0) = Vrem
+        zp(4, x1 - 1) = Len(Gruppu(x1))
+        zp(4, x2 - 1) = Len(Gruppu(x2))
+        zp(4, x3 - 1) = Len(Gruppu(x3))
+        zp(4, x4 - 1) = Len(Gruppu(x4))
+        zp(4, x5 - 1) = Len(Gruppu(x5))
+        zp(3, x1 - 1) = 2
+        zp(3, x2 - 1) = 2
+        zp(3, x3 - 1) = 2
+        zp(3, x4 - 1) = 2
+        zp(3, x5 - 1) = 1
+        zp(2, x1 - 1) = 3.2
+        zp(2, x2 - 1) = 3.2
+        zp(2, x3 - 1) = 3.2
+        zp(2, x4 - 1) = 3.2
+        zp(2, x5 - 1) = 3
+        zp(1, 0) = 3
+        Return Vrem
+    End Function
+    ''' <summary>
+    ''' The tree is a 1x2 root; one port feeds a 1x2 whose two ports feed a 1x2 each, to x1, x2 and
+    ''' to x3, x4, and x5 hangs on the root.
+    ''' </summary>
+    Public Function Formula57(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
+        Dim text3 As [Decimal] = 0
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 3 * v1
+        Vrem = text3
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 3 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 3 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 3 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        zpRez(1, 0) = Vrem
+        zp(4, x1 - 1) = Len(Gruppu(x1))
+        zp(4, x2 - 1) = Len(Gruppu(x2))
+        zp(4, x3 - 1) = Len(Gruppu(x3))
+        zp(4, x4 - 1) = Len(Gruppu(x4))
+        zp(4, x5 - 1) = Len(Gruppu(x5))
+        zp(3, x1 - 1) = 2
+        zp(3, x2 - 1) = 2
+        zp(3, x3 - 1) = 2
+        zp(3, x4 - 1) = 2
+        zp(3, x5 - 1) = 1
+        zp(2, x1 - 1) = 2.2
+        zp(2, x2 - 1) = 2.2
+        zp(2, x3 - 1) = 2.2
+        zp(2, x4 - 1) = 2.2
+        zp(2, x5 - 1) = 1
+        zp(1, x1 - 1) = 2.2
+        zp(1, x2 - 1) = 2.2
+        zp(1, x3 - 1) = 2.2
+        zp(1, x4 - 1) = 2.2
+        zp(1, x5 - 1) = 2
+        zp(0, 0) = 2
+        Return Vrem
+    End Function
+    ''' <summary>
+    ''' The tree is a 1x2 root; one port feeds a 1x2 that feeds a 1x2 to x1, x2 and x3 directly, and
+    ''' the other port feeds a 1x2 to x4, x5.
+    ''' </summary>
+    Public Function Formula58(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
+        Dim text3 As [Decimal] = 0
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 3 * v1
+        Vrem = text3
+        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 3 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(2) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(2) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        text3 = CallFunction(2) + CallFunction(2) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + 2 * v1
+        If (Vrem < text3) Then
+            Vrem = text3
+        End If
+        zpRez(1, 0) = Vrem
+        zp(4, x1 - 1) = Len(Gruppu(x1))
+        zp(4, x2 - 1) = Len(Gruppu(x2))
+        zp(4, x3 - 1) = Len(Gruppu(x3))
+        zp(4, x4 - 1) = Len(Gruppu(x4))
+        zp(4, x5 - 1) = Len(Gruppu(x5))
+        zp(3, x1 - 1) = 2
+        zp(3, x2 - 1) = 2
+        zp(3, x3 - 1) = 1
+        zp(3, x4 - 1) = 1
+        zp(3, x5 - 1) = 1
+        zp(2, x1 - 1) = 2.2
+        zp(2, x2 - 1) = 2.2
+        zp(2, x3 - 1) = 2
+        zp(2, x4 - 1) = 2
+        zp(2, x5 - 1) = 2
+        zp(1, x1 - 1) = 2.2
+        zp(1, x2 - 1) = 2.2
+        zp(1, x3 - 1) = 2.2
+        zp(1, x4 - 1) = 2.2
+        zp(1, x5 - 1) = 2.2
+        zp(0, 0) = 2
+        Return Vrem
+    End Function
 End Class
