@@ -463,6 +463,7 @@ Partial Public Class Form1
                     Dim g, p0 As Integer
                     g = 0
                     zsss = ""
+                    zss = ""
                     ' Group 3 may take readings from either group 1 or group 2. The reading is
                     ' removed from both strings, and a string that does not hold it is unchanged.
                     If Math.Abs(z(i, 0) - z(l, 0)) < zx(l) Then
@@ -555,6 +556,8 @@ Partial Public Class Form1
                     Dim g, p0 As Integer
                     g = 0
                     zsss = ""
+                    zss = ""
+                    zss1 = ""
                     If Math.Abs(z(i, 0) - z(l, 0)) < zx(l) Then
                         ' Group 4 scans all three earlier groups for the reading it takes.
                         While g < 10
@@ -661,6 +664,9 @@ Partial Public Class Form1
                     Dim g, p0 As Integer
                     g = 0
                     zsss = ""
+                    zss = ""
+                    zss1 = ""
+                    zss2 = ""
                     If Math.Abs(z(i, 0) - z(l, 0)) < zx(l) Then
                         ' Group 5 removes the reading from whichever of the four earlier groups
                         ' holds it.
