@@ -1,0 +1,120 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Drives Form1 as a user does: the form is shown, the text boxes are typed into and the buttons
+' are clicked. The losses are 3.5, 5.5, 7 and 9 for 1x2 to 1x5 and 0.5 per stage unless a test
+' says otherwise.
+Public Class Form1Tests
+    Implements IDisposable
+
+    Private ReadOnly form As New Form1()
+
+    Public Sub New()
+        form.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        form.Dispose()
+    End Sub
+
+    Private Sub Group(tolerance As String, readings As String)
+        Dim values = readings.Split(" "c)
+        For i = 0 To values.Length - 1
+            form.Controls("TextBox" & (i + 1)).Text = values(i)
+        Next
+        form.TextBox20.Text = tolerance
+        form.Button2.PerformClick()
+    End Sub
+
+    Private Function Calculate(Optional losses As String = "3.5 5.5 7 9 10 11 12 13 14") As Decimal
+        Dim values = losses.Split(" "c)
+        For k = 0 To values.Length - 1
+            form.Controls("TextBox" & (26 + k)).Text = values(k)
+        Next
+        form.TextBox13.Text = "0.5"
+        form.Button1.PerformClick()
+        Return CDec(form.TextBox18.Text)
+    End Function
+
+    Private Shared Function Rows(box As TextBox) As String()
+        Return box.Text.Split(ControlChars.Lf).Select(Function(r) String.Join(" ", r.Split({" "c, ControlChars.Cr}, StringSplitOptions.RemoveEmptyEntries))).Where(Function(r) r <> "").ToArray()
+    End Function
+
+    <Fact>
+    Public Sub StartShowsBothTablesAsFiveRowsOfZeros()
+        Assert.Equal(Enumerable.Repeat("0 0 0 0 0", 5), Rows(form.TextBox12))
+        Assert.Equal(Enumerable.Repeat("0 0 0 0 0", 5), Rows(form.TextBox19))
+    End Sub
+
+    <Fact>
+    Public Sub GroupingMovesAReadingToTheCloserSeed()
+        Group("0.5", "10 10.4 10.7 15 15.2 20")
+        Assert.Equal({"0", "21", "34", "5", ""}, {form.TextBox11.Text, form.TextBox14.Text, form.TextBox15.Text, form.TextBox16.Text, form.TextBox17.Text})
+        Assert.Equal({10D, 10.7D, 15.2D, 20D}, {CDec(form.TextBox21.Text), CDec(form.TextBox22.Text), CDec(form.TextBox23.Text), CDec(form.TextBox24.Text)})
+        Assert.Equal("6", form.Label22.Text)
+        Assert.Equal("4", form.Label25.Text)
+    End Sub
+
+    <Fact>
+    Public Sub GroupingTwoReadingsMovedAwayLeavesTheOtherMembers()
+        Group("1", "10 20 20.6 20.7 21")
+        Assert.Equal({"0", "1", "423"}, {form.TextBox11.Text, form.TextBox14.Text, form.TextBox15.Text})
+        Assert.Equal("3", form.Label25.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyToleranceBecomesZeroAndJoinsNothing()
+        Group("", "10 10")
+        Assert.Equal("0", form.TextBox20.Text)
+        Assert.Equal({"0", "1"}, {form.TextBox11.Text, form.TextBox14.Text})
+        Assert.Equal("2", form.Label25.Text)
+    End Sub
+
+    ' One group: 10.2 + 1x2 (two readings) + 0.5. Two groups: 1x2 + 12 + 1 stage each.
+    ' Three groups: a 1x2 root with group 3 on it and groups 1, 2 on a second 1x2: 11 + 8.
+    ' Four groups: a 1x3 root with groups 3, 4 on it and groups 1, 2 on a 1x2: 11 + 10.
+    <Theory>
+    <InlineData("10 10.2", 14.2)>
+    <InlineData("10 12", 16.5)>
+    <InlineData("10 11 14", 19)>
+    <InlineData("10 11 12 14", 21)>
+    Public Sub CalculationForOneToFourGroups(readings As String, expected As Double)
+        Group("0.5", readings)
+        Assert.Equal(CDec(expected), Calculate())
+    End Sub
+
+    ' Groups 1 to 5 with highest readings 1 to 5. The best of the twelve trees is a 1x2 root
+    ' feeding a 1x3 (groups 1-3, 10 each) and a 1x2 (groups 4, 5, 8 each): 5 + 8.
+    <Fact>
+    Public Sub CalculationForFiveGroupsTakesTheBestTree()
+        Group("0.5", "1 2 3 4 5")
+        Assert.Equal("5", form.Label25.Text)
+        Assert.Equal(13D, Calculate())
+    End Sub
+
+    ' With a cheap 1x3 the best tree is a 1x3 root with groups 4, 5 on it (1.5 each) and
+    ' groups 1-3 on a second 1x3 (3 each): 5 + 1.5.
+    <Fact>
+    Public Sub CalculationForFiveGroupsCanChooseTwoStagesOf1x3()
+        Group("0.5", "1 2 3 4 5")
+        Assert.Equal(6.5D, Calculate("10 1 10 10 10 10 10 10 10"))
+        Assert.Equal({"0 3 3.3 3 1", "0 0 3.3 3 1", "0 0 3.3 3 1", "0 0 3 1 1", "0 0 3 1 1"}, Rows(form.TextBox12))
+    End Sub
+
+    <Fact>
+    Public Sub MenuItemsOpenTheirWindows()
+        form.ПомощьToolStripMenuItem.PerformClick()
+        form.СвязьToolStripMenuItem.PerformClick()
+        form.СвязьToolStripMenuItem1.PerformClick()
+        Dim open = Application.OpenForms.Cast(Of Form)().ToList()
+        Assert.Contains(open, Function(f) TypeOf f Is Help AndAlso f.Text = "Помощь")
+        Assert.Contains(open, Function(f) f.GetType() Is GetType(Help1))
+        Assert.Contains(open, Function(f) TypeOf f Is Svyaz)
+        For Each f In open.Where(Function(o) o IsNot form)
+            f.Close()
+        Next
+        form.ПомощьToolStripMenuItem.PerformClick()
+        Dim reopened = Application.OpenForms.OfType(Of Help)().Single()
+        Assert.False(open.Contains(reopened))
+        reopened.Close()
+    End Sub
+End Class
