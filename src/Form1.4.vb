@@ -516,11 +516,11 @@ Partial Public Class Form1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            Vrez = CallFunction(2) + CallFunction(3) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
@@ -535,8 +535,8 @@ Partial Public Class Form1
             zp(4, 3) = Len(TextBox16.Text)
             zp(3, 0) = 3
             zp(3, 1) = 3
-            zp(3, 2) = 1
-            zp(3, 3) = 3
+            zp(3, 2) = 3
+            zp(3, 3) = 1
             zp(2, 0) = 2
         End If
 

@@ -149,7 +149,7 @@ Partial Public Class Form1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(1) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        text3 = CallFunction(2) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
@@ -173,10 +173,9 @@ Partial Public Class Form1
         zp(1, x2 - 1) = 2.2
         zp(1, x3 - 1) = 2.2
         zp(1, x4 - 1) = 2.2
-        zp(1, x5 - 1) = 1
-        ' This is written after the per-branch row 1 values, so it overrides a branch whose index
-        ' is 1.
-        zp(1, 0) = 2
+        zp(1, x5 - 1) = 2
+        ' The root 1x2 is noted in column 0, which no branch of this tree uses.
+        zp(0, 0) = 2
         Return Vrem
     End Function
     Public Function Formula54(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])

@@ -473,10 +473,9 @@ Partial Public Class Form1
             Dim i2 As Decimal = 0
             Dim i1 As Decimal = 0
 
-            ' The search starts at 1000 and keeps only strictly smaller results. If no formula and
-            ' ordering gives less than 1000, case5 stays 0, no Select branch matches, and
-            ' TextBox18 shows the 0 set at the start of the click.
-            zpRezVrem = 1000
+            ' The search starts above any result and keeps only strictly smaller ones, so the
+            ' first formula tried is always taken and case5 is never left at 0.
+            zpRezVrem = Decimal.MaxValue
 
             i5 = 0
             ' The five nested loops, with their inequality checks, visit every ordering of the

@@ -71,12 +71,14 @@ Public Class Form1Tests
 
     ' One group: 10.2 + 1x2 (two readings) + 0.5. Two groups: 1x2 + 12 + 1 stage each.
     ' Three groups: a 1x2 root with group 3 on it and groups 1, 2 on a second 1x2: 11 + 8.
-    ' Four groups: a 1x3 root with groups 3, 4 on it and groups 1, 2 on a 1x2: 11 + 10.
+    ' Four groups: a 1x3 root with groups 3, 4 on it and groups 1, 2 on a 1x2: 11 + 10. With group
+    ' 4 at 9, a 1x2 root with group 4 on it and groups 1-3 on a 1x3: 3.5 + 5.5 + 3 + 1.
     <Theory>
     <InlineData("10 10.2", 14.2)>
     <InlineData("10 12", 16.5)>
     <InlineData("10 11 14", 19)>
     <InlineData("10 11 12 14", 21)>
+    <InlineData("1 2 3 9", 13)>
     Public Sub CalculationForOneToFourGroups(readings As String, expected As Double)
         Group("0.5", readings)
         Assert.Equal(CDec(expected), Calculate())
@@ -89,6 +91,17 @@ Public Class Form1Tests
         Group("0.5", "1 2 3 4 5")
         Assert.Equal("5", form.Label25.Text)
         Assert.Equal(13D, Calculate())
+        ' With losses of 1000 every tree costs over 1000, and the single 1x5 is still found.
+        Assert.Equal(1005.5D, Calculate("1000 1000 1000 1000 1000 1000 1000 1000 1000"))
+    End Sub
+
+    ' Group 5 far above the rest: the best tree is a 1x2 root with group 5 on it, 3.5 + 20.5, and
+    ' the root is noted in column 0 of group 1's row.
+    <Fact>
+    Public Sub CalculationForFiveGroupsPutsEveryGroupBehindASplitter()
+        Group("0.5", "1 2 3 4 20")
+        Assert.Equal(24D, Calculate("3.5 5.5 30 9 10 11 12 13 14"))
+        Assert.Equal({"2 2.2 2.3 3 1", "0 2.2 2.3 3 1", "0 2.2 2.3 3 1", "0 2.2 2 1 1", "0 2 1 1 1"}, Rows(form.TextBox12))
     End Sub
 
     ' With a cheap 1x3 the best tree is a 1x3 root with groups 4, 5 on it (1.5 each) and
