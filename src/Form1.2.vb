@@ -317,24 +317,27 @@ Partial Public Class Form1
         ' k is reused to hold the whole tolerance value, for example "0.5" gives 0 + 5 / 10.
         k = l + (k / p)
         v = k
-        ' Group 1 is always seeded with reading 0. Group text boxes list members as one digit per
-        ' reading index, seed first, so all later code depends on indices staying 0 to 9.
+        ' Group 1 is seeded with the first filled reading. Group text boxes list members as one
+        ' digit per reading index, seed first, so all later code depends on indices staying 0 to 9.
         i = 0
+        While i < 10 AndAlso Svobodnue(i) = 0
+            i = i + 1
+        End While
         l = 1
-        TextBox11.Text = z(0, 1)
-        zsMax(1) = z(0, 0)
+        TextBox11.Text = z(i, 1)
+        zsMax(1) = z(i, 0)
         zsn = 1
         ' The seed is marked taken so no later group can pick it as its own seed.
-        Svobodnue(0) = 0
+        Svobodnue(i) = 0
         l = i + 1
         While l < 10
             ' Group 1 only takes free readings, because no earlier group exists to take one from.
             ' Seed 10 with tolerance 0.5: 10.4 joins, but 10.5 does not.
-            If Math.Abs(z(0, 0) - z(l, 0)) < v AndAlso Svobodnue(l) = 1 Then
+            If Math.Abs(z(i, 0) - z(l, 0)) < v AndAlso Svobodnue(l) = 1 Then
                 TextBox11.Text = TextBox11.Text & z(l, 1)
                 ' zx(l) keeps the distance from reading l to the seed of the group that holds it.
                 ' A later group may take the reading only by beating this distance.
-                zx(l) = Math.Abs(z(0, 0) - z(l, 0))
+                zx(l) = Math.Abs(z(i, 0) - z(l, 0))
                 If z(l, 0) > zsMax(1) Then zsMax(1) = z(l, 0)
                 Svobodnue(l) = 0
             End If
@@ -355,8 +358,8 @@ Partial Public Class Form1
             End If
             i = i + 1
         End While
-        ' Reading 0 is already in group 1, so a seed found here is at least 1 and its index z(i,
-        ' 1) is nonzero.
+        ' Reading 0 is already in group 1 or empty, so a seed found here is at least 1 and its
+        ' index z(i, 1) is nonzero.
         If z(i, 1) <> 0 Then
             TextBox14.Text = z(i, 1)
             zsMax(2) = z(i, 0)
@@ -368,10 +371,10 @@ Partial Public Class Form1
         zss2 = ""
         zss1 = ""
         ' Marked taken before the scan, and the scan also steps over l = i, so the seed is never
-        ' compared with itself.
+        ' compared with itself. With no free reading left, i is 10 and there is nothing to scan.
         Svobodnue(i) = 0
         l = 0
-        While l < 10
+        While l < 10 AndAlso i < 10
             ' This loop starts at 0, so readings already placed in group 1 are checked too and may
             ' be moved.
             If i = l Then l = l + 1
@@ -452,13 +455,14 @@ Partial Public Class Form1
         End If
         Svobodnue(i) = 0
         l = 0
-        While l < 10
+        While l < 10 AndAlso i < 10
             If i = l Then l = l + 1
             If Math.Abs(z(i, 0) - z(l, 0)) < v Then
                 If Svobodnue(l) = 1 Then
                     TextBox15.Text = TextBox15.Text & z(l, 1)
                     If z(l, 0) > zsMax(3) Then zsMax(3) = z(l, 0)
                     Svobodnue(l) = 0
+                    zx(l) = Math.Abs(z(i, 0) - z(l, 0))
                 Else
                     Dim g, p0 As Integer
                     g = 0
@@ -552,6 +556,7 @@ Partial Public Class Form1
                     TextBox16.Text = TextBox16.Text & z(l, 1)
                     If z(l, 0) > zsMax(4) Then zsMax(4) = z(l, 0)
                     Svobodnue(l) = 0
+                    zx(l) = Math.Abs(z(i, 0) - z(l, 0))
                 Else
                     Dim g, p0 As Integer
                     g = 0

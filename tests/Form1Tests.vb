@@ -18,8 +18,8 @@ Public Class Form1Tests
 
     Private Sub Group(tolerance As String, readings As String)
         Dim values = readings.Split(" "c)
-        For i = 0 To values.Length - 1
-            form.Controls("TextBox" & (i + 1)).Text = values(i)
+        For i = 0 To 9
+            form.Controls("TextBox" & (i + 1)).Text = If(i < values.Length, values(i), "")
         Next
         form.TextBox20.Text = tolerance
         form.Button2.PerformClick()
@@ -52,6 +52,13 @@ Public Class Form1Tests
         Assert.Equal({10D, 10.7D, 15.2D, 20D}, {CDec(form.TextBox21.Text), CDec(form.TextBox22.Text), CDec(form.TextBox23.Text), CDec(form.TextBox24.Text)})
         Assert.Equal("6", form.Label22.Text)
         Assert.Equal("4", form.Label25.Text)
+        ' Reading 4 joined group 3 as a free reading and still moves to group 4's closer seed.
+        Group("1", "0 10 20 21.5 20.9")
+        Assert.Equal({"0", "1", "2", "34"}, {form.TextBox11.Text, form.TextBox14.Text, form.TextBox15.Text, form.TextBox16.Text})
+        ' With no free reading left there is no group 2 for reading 1 to move to.
+        Group("0.5", "0.3 0.1")
+        Assert.Equal({"01", ""}, {form.TextBox11.Text, form.TextBox14.Text})
+        Assert.Equal("1", form.Label25.Text)
     End Sub
 
     <Fact>
