@@ -3,8 +3,12 @@ Partial Public Class Form1
 
     'Расчет выборки
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' An empty tolerance becomes "0" so the parse below never hands Int an empty string; with
-        ' a tolerance of 0 no reading joins another, because every group test is a strict "<".
+        ' Text that the parse below can't read, such as "10,4", is refused before anything changes.
+        For Each box As System.Windows.Forms.TextBox In {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBox10, TextBox20}
+            If Not ProverkaChisla(box) Then Exit Sub
+        Next
+        ' An empty tolerance becomes "0"; with a tolerance of 0 no reading joins another, because
+        ' every group test is a strict "<".
         If TextBox20.Text = "" Then TextBox20.Text = "0"
         ' Runs before the boxes are cleared and the readings are parsed. zn is only added to
         ' below, so the reading count carries on from whatever value zn holds at this point.
@@ -29,8 +33,8 @@ Partial Public Class Form1
         ' Each filled box stores its value in z(x, 0) and its own index x in z(x, 1), and is
         ' marked free in Svobodnue(x). The digits after the dot are read as a whole number and
         ' scaled by p: "12.05" gives l = 12, n = "05", p = 100, k = 5, value 12.05. Without a dot,
-        ' l and p stay 0 and 1, so "12" gives 12. Only "." counts as the separator, and both sides
-        ' of it need digits, or Int receives an empty string.
+        ' l and p stay 0 and 1, so "12" gives 12. Only "." counts as the separator, and Val reads
+        ' an empty side as 0, so ".5" gives 0.5 and "5." gives 5.
         If TextBox1.Text <> "" Then
             Svobodnue(0) = 1
             n = ""
@@ -43,7 +47,7 @@ Partial Public Class Form1
                 If Mid(TextBox1.Text, i, 1) <> "." Then
                     n = n + Mid(TextBox1.Text, i, 1)
                 Else
-                    l = Int(n)
+                    l = Val(n)
                     n = ""
                     While i < Len(TextBox1.Text)
                         i = i + 1
@@ -52,7 +56,7 @@ Partial Public Class Form1
                     End While
                 End If
             End While
-            k = Int(n)
+            k = Val(n)
             z(0, 0) = l + (k / p)
             z(0, 1) = 0
             zn = zn + 1
@@ -69,7 +73,7 @@ Partial Public Class Form1
                 If Mid(TextBox2.Text, i, 1) <> "." Then
                     n = n + Mid(TextBox2.Text, i, 1)
                 Else
-                    l = Int(n)
+                    l = Val(n)
                     n = ""
                     While i < Len(TextBox2.Text)
                         i = i + 1
@@ -78,7 +82,7 @@ Partial Public Class Form1
                     End While
                 End If
             End While
-            k = Int(n)
+            k = Val(n)
             z(1, 0) = l + (k / p)
             z(1, 1) = 1
             zn = zn + 1
@@ -95,7 +99,7 @@ Partial Public Class Form1
                 If Mid(TextBox3.Text, i, 1) <> "." Then
                     n = n + Mid(TextBox3.Text, i, 1)
                 Else
-                    l = Int(n)
+                    l = Val(n)
                     n = ""
                     While i < Len(TextBox3.Text)
                         i = i + 1
@@ -104,7 +108,7 @@ Partial Public Class Form1
                     End While
                 End If
             End While
-            k = Int(n)
+            k = Val(n)
             z(2, 0) = l + (k / p)
             z(2, 1) = 2
             zn = zn + 1
@@ -121,7 +125,7 @@ Partial Public Class Form1
                 If Mid(TextBox4.Text, i, 1) <> "." Then
                     n = n + Mid(TextBox4.Text, i, 1)
                 Else
-                    l = Int(n)
+                    l = Val(n)
                     n = ""
                     While i < Len(TextBox4.Text)
                         i = i + 1
@@ -130,7 +134,7 @@ Partial Public Class Form1
                     End While
                 End If
             End While
-            k = Int(n)
+            k = Val(n)
             z(3, 0) = l + (k / p)
             z(3, 1) = 3
             zn = zn + 1
@@ -147,7 +151,7 @@ Partial Public Class Form1
                 If Mid(TextBox5.Text, i, 1) <> "." Then
                     n = n + Mid(TextBox5.Text, i, 1)
                 Else
-                    l = Int(n)
+                    l = Val(n)
                     n = ""
                     While i < Len(TextBox5.Text)
                         i = i + 1
@@ -156,7 +160,7 @@ Partial Public Class Form1
                     End While
                 End If
             End While
-            k = Int(n)
+            k = Val(n)
             z(4, 0) = l + (k / p)
             z(4, 1) = 4
             zn = zn + 1
@@ -173,7 +177,7 @@ Partial Public Class Form1
                 If Mid(TextBox6.Text, i, 1) <> "." Then
                     n = n + Mid(TextBox6.Text, i, 1)
                 Else
-                    l = Int(n)
+                    l = Val(n)
                     n = ""
                     While i < Len(TextBox6.Text)
                         i = i + 1
@@ -182,7 +186,7 @@ Partial Public Class Form1
                     End While
                 End If
             End While
-            k = Int(n)
+            k = Val(n)
             z(5, 0) = l + (k / p)
             z(5, 1) = 5
             zn = zn + 1
@@ -199,7 +203,7 @@ Partial Public Class Form1
                 If Mid(TextBox7.Text, i, 1) <> "." Then
                     n = n + Mid(TextBox7.Text, i, 1)
                 Else
-                    l = Int(n)
+                    l = Val(n)
                     n = ""
                     While i < Len(TextBox7.Text)
                         i = i + 1
@@ -208,7 +212,7 @@ Partial Public Class Form1
                     End While
                 End If
             End While
-            k = Int(n)
+            k = Val(n)
             z(6, 0) = l + (k / p)
             z(6, 1) = 6
             zn = zn + 1
@@ -225,7 +229,7 @@ Partial Public Class Form1
                 If Mid(TextBox8.Text, i, 1) <> "." Then
                     n = n + Mid(TextBox8.Text, i, 1)
                 Else
-                    l = Int(n)
+                    l = Val(n)
                     n = ""
                     While i < Len(TextBox8.Text)
                         i = i + 1
@@ -234,7 +238,7 @@ Partial Public Class Form1
                     End While
                 End If
             End While
-            k = Int(n)
+            k = Val(n)
             z(7, 0) = l + (k / p)
             z(7, 1) = 7
             zn = zn + 1
@@ -251,7 +255,7 @@ Partial Public Class Form1
                 If Mid(TextBox9.Text, i, 1) <> "." Then
                     n = n + Mid(TextBox9.Text, i, 1)
                 Else
-                    l = Int(n)
+                    l = Val(n)
                     n = ""
                     While i < Len(TextBox9.Text)
                         i = i + 1
@@ -260,7 +264,7 @@ Partial Public Class Form1
                     End While
                 End If
             End While
-            k = Int(n)
+            k = Val(n)
             z(8, 0) = l + (k / p)
             z(8, 1) = 8
             zn = zn + 1
@@ -277,7 +281,7 @@ Partial Public Class Form1
                 If Mid(TextBox10.Text, i, 1) <> "." Then
                     n = n + Mid(TextBox10.Text, i, 1)
                 Else
-                    l = Int(n)
+                    l = Val(n)
                     n = ""
                     While i < Len(TextBox10.Text)
                         i = i + 1
@@ -286,7 +290,7 @@ Partial Public Class Form1
                     End While
                 End If
             End While
-            k = Int(n)
+            k = Val(n)
             z(9, 0) = l + (k / p)
             z(9, 1) = 9
             zn = zn + 1
@@ -304,7 +308,7 @@ Partial Public Class Form1
             If Mid(TextBox20.Text, i, 1) <> "." Then
                 n = n + Mid(TextBox20.Text, i, 1)
             Else
-                l = Int(n)
+                l = Val(n)
                 n = ""
                 While i < Len(TextBox20.Text)
                     i = i + 1
@@ -313,7 +317,7 @@ Partial Public Class Form1
                 End While
             End If
         End While
-        k = Int(n)
+        k = Val(n)
         ' k is reused to hold the whole tolerance value, for example "0.5" gives 0 + 5 / 10.
         k = l + (k / p)
         v = k

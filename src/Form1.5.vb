@@ -5,7 +5,8 @@ Partial Public Class Form1
     ''' <summary>
     ''' Parses text such as "12.34" by hand, using only "." as the decimal separator. The integer
     ''' part is taken before the first dot, and every later character counts as a fractional digit.
-    ''' Besides returning the value, it stores it in v2.
+    ''' Val reads an empty part as 0, so "" gives 0, ".5" 0.5 and "5." 5. Besides returning the
+    ''' value, it stores it in v2.
     ''' </summary>
     Public Function TextVChislo(ByVal qw As String)
         Dim text3, Schet, Shch, znak, dts As [Decimal]
@@ -19,7 +20,7 @@ Partial Public Class Form1
             If (Mid(qw, Schet, 1) <> "."c) Then
                 ss = ss & Mid(qw, Schet, 1)
             Else
-                Shch = Int(ss)
+                Shch = Val(ss)
                 ss = ""
                 While (Schet < Len(qw))
                     Schet = Schet + 1
@@ -31,13 +32,24 @@ Partial Public Class Form1
                 End While
             End If
         End While
-        znak = Int(ss)
+        znak = Val(ss)
         ' For "12.34", Shch is 12, znak is 34 and dts is 100, giving 12.34. Without a dot, dts
-        ' stays 1 and the whole text is the integer.
+        ' stays 1 and the whole text is the integer. For "-1.5" the fraction takes the sign too.
+        If Mid(qw, 1, 1) = "-" AndAlso dts > 1 Then znak = -znak
         znak = Shch + (znak / dts)
         v2 = znak
         text3 = v2
         Return text3
+    End Function
+    ''' <summary>
+    ''' True when the box is empty or holds digits with at most one ".", as the hand parsers read
+    ''' them. Otherwise says so, puts the focus on the box and gives False.
+    ''' </summary>
+    Public Function ProverkaChisla(ByVal box As System.Windows.Forms.TextBox) As Boolean
+        If System.Text.RegularExpressions.Regex.IsMatch(box.Text, "^([0-9]+\.?[0-9]*|\.[0-9]+)?$") Then Return True
+        MsgBox("Введите число с точкой, например 10.4", vbExclamation)
+        box.Focus()
+        Return False
     End Function
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim sb As Integer

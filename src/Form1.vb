@@ -189,6 +189,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        ' Text that the parse below and TextVChislo can't read, such as "0,5", is refused before
+        ' anything changes.
+        For Each box As System.Windows.Forms.TextBox In {TextBox13, TextBox26, TextBox27, TextBox28, TextBox29, TextBox30, TextBox31, TextBox32, TextBox33, TextBox34}
+            If Not ProverkaChisla(box) Then Exit Sub
+        Next
 
         ' Groups are kept at indices 1 to 5, and index 0 of Gruppu is not used.
         Gruppu(1) = TextBox11.Text
@@ -221,12 +226,13 @@ Partial Public Class Form1
 
         ' Hand-parses TextBox13 into a Decimal: digits before the first "." become b, and x grows
         ' by 10 for every character after it. For "12.5", b = 12, string1 = "5" and x = 10, so d =
-        ' 12 + 5/10 = 12.5. For "0.05", x = 100, so the leading zero is kept and d = 0.05.
+        ' 12 + 5/10 = 12.5. For "0.05", x = 100, so the leading zero is kept and d = 0.05. Val
+        ' reads an empty side as 0, so ".5" gives 0.5 and an empty field 0.
         While a < Len(TextBox13.Text)
             a += 1
 
             If Mid(TextBox13.Text, a, 1) = "." Then
-                b = Int(string1)
+                b = Val(string1)
                 string1 = ""
                 While a < Len(TextBox13.Text)
                     a = a + 1
@@ -242,7 +248,7 @@ Partial Public Class Form1
 
         ' With no "." in the text, x stays 1 and the whole text is taken as an integer: "7" gives
         ' d = 7.
-        d = Int(string1)
+        d = Val(string1)
         d = b + d / x
         v1 = d
 

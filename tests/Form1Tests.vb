@@ -25,12 +25,12 @@ Public Class Form1Tests
         form.Button2.PerformClick()
     End Sub
 
-    Private Function Calculate(Optional losses As String = "3.5 5.5 7 9 10 11 12 13 14") As Decimal
+    Private Function Calculate(Optional losses As String = "3.5 5.5 7 9 10 11 12 13 14", Optional stage As String = "0.5") As Decimal
         Dim values = losses.Split(" "c)
         For k = 0 To values.Length - 1
             form.Controls("TextBox" & (26 + k)).Text = values(k)
         Next
-        form.TextBox13.Text = "0.5"
+        form.TextBox13.Text = stage
         form.Button1.PerformClick()
         Return CDec(form.TextBox18.Text)
     End Function
@@ -109,6 +109,38 @@ Public Class Form1Tests
         Group("0.5", "1 2 3 4 20")
         Assert.Equal(24D, Calculate("3.5 5.5 30 9 10 11 12 13 14"))
         Assert.Equal({"2 2.2 2.3 3 1", "0 2.2 2.3 3 1", "0 2.2 2.3 3 1", "0 2.2 2 1 1", "0 2 1 1 1"}, Rows(form.TextBox12))
+    End Sub
+
+    ' An empty side of the dot, or an empty field, counts as 0: "10." is 10 and ".5" is 0.5.
+    <Fact>
+    Public Sub EmptyPartOfANumberCountsAsZero()
+        Group("0.5", "10. .2")
+        Assert.Equal({10D, 0.2D}, {CDec(form.TextBox21.Text), CDec(form.TextBox22.Text)})
+        Assert.Equal(14D, Calculate("3.", ".5"))
+        Assert.Equal(13D, Calculate("3.", ""))
+    End Sub
+
+    ' Only digits with at most one dot are read: "10,4" and "0,5" are refused with a message
+    ' before anything changes.
+    <Fact>
+    Public Sub TextThatIsNotAPlainNumberIsRefused()
+        Dim messages = 0
+        Using closer As New Timer With {.Interval = 50}
+            AddHandler closer.Tick, Sub()
+                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot form).ToList()
+                                            messages += 1
+                                            f.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            Group("0.5", "10,4 10")
+            Assert.Equal("", form.Label22.Text)
+            Group("0.5", "10 12")
+            form.TextBox13.Text = "0,5"
+            form.Button1.PerformClick()
+            Assert.Equal("", form.TextBox18.Text)
+        End Using
+        Assert.Equal(2, messages)
     End Sub
 
     ' With a cheap 1x3 the best tree is a 1x3 root with groups 4, 5 on it (1.5 each) and
