@@ -102,15 +102,6 @@ Public Class Form1Tests
         Assert.Equal(1005.5D, Calculate("1000 1000 1000 1000 1000 1000 1000 1000 1000"))
     End Sub
 
-    ' Group 5 far above the rest: the best tree is a 1x2 root with group 5 on it, 3.5 + 20.5, and
-    ' the root is noted in column 0 of group 1's row.
-    <Fact>
-    Public Sub CalculationForFiveGroupsPutsEveryGroupBehindASplitter()
-        Group("0.5", "1 2 3 4 20")
-        Assert.Equal(24D, Calculate("3.5 5.5 30 9 10 11 12 13 14"))
-        Assert.Equal({"2 2.2 2.3 3 1", "0 2.2 2.3 3 1", "0 2.2 2.3 3 1", "0 2.2 2 1 1", "0 2 1 1 1"}, Rows(form.TextBox12))
-    End Sub
-
     ' An empty side of the dot, or an empty field, counts as 0: "10." is 10 and ".5" is 0.5.
     <Fact>
     Public Sub EmptyPartOfANumberCountsAsZero()
@@ -144,12 +135,15 @@ Public Class Form1Tests
     End Sub
 
     ' With a cheap 1x3 the best tree is a 1x3 root with groups 4, 5 on it (1.5 each) and
-    ' groups 1-3 on a second 1x3 (3 each): 5 + 1.5.
-    <Fact>
-    Public Sub CalculationForFiveGroupsCanChooseTwoStagesOf1x3()
-        Group("0.5", "1 2 3 4 5")
-        Assert.Equal(6.5D, Calculate("10 1 10 10 10 10 10 10 10"))
-        Assert.Equal({"0 3 3.3 3 1", "0 0 3.3 3 1", "0 0 3.3 3 1", "0 0 3 1 1", "0 0 3 1 1"}, Rows(form.TextBox12))
+    ' groups 1-3 on a second 1x3 (3 each): 5 + 1.5. With group 5 far above the rest it is a 1x2
+    ' root with group 5 on it, 3.5 + 20.5, and the root is noted in column 0 of group 1's row.
+    <Theory>
+    <InlineData("1 2 3 4 5", "10 1 10 10 10 10 10 10 10", 6.5, "0 3 3.3 3 1|0 0 3.3 3 1|0 0 3.3 3 1|0 0 3 1 1|0 0 3 1 1")>
+    <InlineData("1 2 3 4 20", "3.5 5.5 30 9 10 11 12 13 14", 24, "2 2.2 2.3 3 1|0 2.2 2.3 3 1|0 2.2 2.3 3 1|0 2.2 2 1 1|0 2 1 1 1")>
+    Public Sub CalculationForFiveGroupsShowsTheChosenTree(readings As String, losses As String, expected As Double, tree As String)
+        Group("0.5", readings)
+        Assert.Equal(CDec(expected), Calculate(losses))
+        Assert.Equal(tree.Split("|"c), Rows(form.TextBox12))
     End Sub
 
     <Fact>
