@@ -1,6 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
 
     Private components As System.ComponentModel.IContainer
 

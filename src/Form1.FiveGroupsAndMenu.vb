@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Returns the largest of five candidate sums, one per group number, and also leaves that
     ''' maximum in Vrem and zpRez(1, 0). Each x indexes Gruppu and zsMax directly but zp columns as

@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Returns the largest of the four branch path values for layout qw and fills zp and zpRez for
     ''' display. The function is declared without As, so the result comes back as Object holding the

@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     Public v2 As [Decimal]
     ''' <summary>
     ''' Parses text such as "12.34" by hand, using only "." as the decimal separator. The integer

@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     Friend WithEvents TextBox26 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox27 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox28 As System.Windows.Forms.TextBox
