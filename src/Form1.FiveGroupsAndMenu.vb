@@ -8,23 +8,23 @@ Partial Public Class Form1
         Dim f59 As Decimal = 0
         ' A Nothing entry in Gruppu gives a length of 0 here rather than an error. With v1 = 0.5,
         ' the term 2 * v1 adds 1.0 to every candidate in this formula.
-        f59 = CDec(CallFunction(2) + CallFunction(3) + zsMax(CInt(x1)) + CallFunction(Len(Gruppu(CInt(x1)))) + (2 * v1))
+        f59 = CDec(PoteriSplittera(2) + PoteriSplittera(3) + zsMax(CInt(x1)) + PoteriSplittera(Len(Gruppu(CInt(x1)))) + (2 * v1))
         Vrem = f59
-        f59 = CDec(CallFunction(2) + CallFunction(3) + zsMax(CInt(x2)) + CallFunction(Len(Gruppu(CInt(x2)))) + (2 * v1))
+        f59 = CDec(PoteriSplittera(2) + PoteriSplittera(3) + zsMax(CInt(x2)) + PoteriSplittera(Len(Gruppu(CInt(x2)))) + (2 * v1))
         ' The strict comparison keeps the earlier candidate on a tie; only the value is kept, not
         ' which group produced it.
         If Vrem < f59 Then
             Vrem = f59
         End If
-        f59 = CDec(CallFunction(2) + CallFunction(3) + zsMax(CInt(x3)) + CallFunction(Len(Gruppu(CInt(x3)))) + (2 * v1))
+        f59 = CDec(PoteriSplittera(2) + PoteriSplittera(3) + zsMax(CInt(x3)) + PoteriSplittera(Len(Gruppu(CInt(x3)))) + (2 * v1))
         If Vrem < f59 Then
             Vrem = f59
         End If
-        f59 = CDec(CallFunction(2) + CallFunction(2) + zsMax(CInt(x4)) + CallFunction(Len(Gruppu(CInt(x4)))) + (2 * v1))
+        f59 = CDec(PoteriSplittera(2) + PoteriSplittera(2) + zsMax(CInt(x4)) + PoteriSplittera(Len(Gruppu(CInt(x4)))) + (2 * v1))
         If Vrem < f59 Then
             Vrem = f59
         End If
-        f59 = CDec(CallFunction(2) + CallFunction(2) + zsMax(CInt(x5)) + CallFunction(Len(Gruppu(CInt(x5)))) + (2 * v1))
+        f59 = CDec(PoteriSplittera(2) + PoteriSplittera(2) + zsMax(CInt(x5)) + PoteriSplittera(Len(Gruppu(CInt(x5)))) + (2 * v1))
         If Vrem < f59 Then
             Vrem = f59
         End If
@@ -60,21 +60,21 @@ Partial Public Class Form1
     ''' </summary>
     Public Function Formula60(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal) ' НФЗ АЗПРО
         Dim f60 As Decimal = 0
-        f60 = CDec(CallFunction(2) + CallFunction(2) + CallFunction(3) + zsMax(CInt(x1)) + CallFunction(Len(Gruppu(CInt(x1)))) + (3 * v1))
+        f60 = CDec(PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(CInt(x1)) + PoteriSplittera(Len(Gruppu(CInt(x1)))) + (3 * v1))
         Vrem = f60
-        f60 = CDec(CallFunction(2) + CallFunction(2) + CallFunction(3) + zsMax(CInt(x2)) + CallFunction(Len(Gruppu(CInt(x2)))) + (3 * v1))
+        f60 = CDec(PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(CInt(x2)) + PoteriSplittera(Len(Gruppu(CInt(x2)))) + (3 * v1))
         If Vrem < f60 Then
             Vrem = f60
         End If
-        f60 = CDec(CallFunction(2) + CallFunction(3) + zsMax(CInt(x3)) + CallFunction(Len(Gruppu(CInt(x3)))) + (2 * v1))
+        f60 = CDec(PoteriSplittera(2) + PoteriSplittera(3) + zsMax(CInt(x3)) + PoteriSplittera(Len(Gruppu(CInt(x3)))) + (2 * v1))
         If Vrem < f60 Then
             Vrem = f60
         End If
-        f60 = CDec(CallFunction(2) + CallFunction(3) + zsMax(CInt(x4)) + CallFunction(Len(Gruppu(CInt(x4)))) + (2 * v1))
+        f60 = CDec(PoteriSplittera(2) + PoteriSplittera(3) + zsMax(CInt(x4)) + PoteriSplittera(Len(Gruppu(CInt(x4)))) + (2 * v1))
         If Vrem < f60 Then
             Vrem = f60
         End If
-        f60 = CDec(CallFunction(3) + zsMax(CInt(x5)) + CallFunction(Len(Gruppu(CInt(x5)))) + v1)
+        f60 = CDec(PoteriSplittera(3) + zsMax(CInt(x5)) + PoteriSplittera(Len(Gruppu(CInt(x5)))) + v1)
         If Vrem < f60 Then
             Vrem = f60
         End If
@@ -110,26 +110,26 @@ Partial Public Class Form1
         Return Vrem
     End Function
     ''' <summary>
-    ''' Has the same v1 multipliers as Formula60 (3, 3, 2, 2, 1) but different CallFunction terms
+    ''' Has the same v1 multipliers as Formula60 (3, 3, 2, 2, 1) but different PoteriSplittera terms
     ''' and table values.
     ''' </summary>
     Public Function Formula61(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal) ' ПФЗ АЗПРО
         Dim f61 As Decimal = 0
-        f61 = CDec(CallFunction(2) + CallFunction(3) + CallFunction(2) + zsMax(CInt(x1)) + CallFunction(Len(Gruppu(CInt(x1)))) + (3 * v1))
+        f61 = CDec(PoteriSplittera(2) + PoteriSplittera(3) + PoteriSplittera(2) + zsMax(CInt(x1)) + PoteriSplittera(Len(Gruppu(CInt(x1)))) + (3 * v1))
         Vrem = f61
-        f61 = CDec(CallFunction(2) + CallFunction(3) + CallFunction(2) + zsMax(CInt(x2)) + CallFunction(Len(Gruppu(CInt(x2)))) + (3 * v1))
+        f61 = CDec(PoteriSplittera(2) + PoteriSplittera(3) + PoteriSplittera(2) + zsMax(CInt(x2)) + PoteriSplittera(Len(Gruppu(CInt(x2)))) + (3 * v1))
         If Vrem < f61 Then
             Vrem = f61
         End If
-        f61 = CDec(CallFunction(2) + CallFunction(3) + zsMax(CInt(x3)) + CallFunction(Len(Gruppu(CInt(x3)))) + (2 * v1))
+        f61 = CDec(PoteriSplittera(2) + PoteriSplittera(3) + zsMax(CInt(x3)) + PoteriSplittera(Len(Gruppu(CInt(x3)))) + (2 * v1))
         If Vrem < f61 Then
             Vrem = f61
         End If
-        f61 = CDec(CallFunction(2) + CallFunction(3) + zsMax(CInt(x4)) + CallFunction(Len(Gruppu(CInt(x4)))) + (2 * v1))
+        f61 = CDec(PoteriSplittera(2) + PoteriSplittera(3) + zsMax(CInt(x4)) + PoteriSplittera(Len(Gruppu(CInt(x4)))) + (2 * v1))
         If Vrem < f61 Then
             Vrem = f61
         End If
-        f61 = CDec(CallFunction(2) + zsMax(CInt(x5)) + CallFunction(Len(Gruppu(CInt(x5)))) + v1)
+        f61 = CDec(PoteriSplittera(2) + zsMax(CInt(x5)) + PoteriSplittera(Len(Gruppu(CInt(x5)))) + v1)
         If Vrem < f61 Then
             Vrem = f61
         End If
@@ -168,21 +168,21 @@ Partial Public Class Form1
     ''' </summary>
     Public Function Formula62(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal) ' ТФЗ АЗПРО
         Dim f62 As Decimal = 0
-        f62 = CDec(CallFunction(2) + CallFunction(4) + zsMax(CInt(x1)) + CallFunction(Len(Gruppu(CInt(x1)))) + (2 * v1))
+        f62 = CDec(PoteriSplittera(2) + PoteriSplittera(4) + zsMax(CInt(x1)) + PoteriSplittera(Len(Gruppu(CInt(x1)))) + (2 * v1))
         Vrem = f62
-        f62 = CDec(CallFunction(2) + CallFunction(4) + zsMax(CInt(x2)) + CallFunction(Len(Gruppu(CInt(x2)))) + (2 * v1))
+        f62 = CDec(PoteriSplittera(2) + PoteriSplittera(4) + zsMax(CInt(x2)) + PoteriSplittera(Len(Gruppu(CInt(x2)))) + (2 * v1))
         If Vrem < f62 Then
             Vrem = f62
         End If
-        f62 = CDec(CallFunction(4) + zsMax(CInt(x3)) + CallFunction(Len(Gruppu(CInt(x3)))) + v1)
+        f62 = CDec(PoteriSplittera(4) + zsMax(CInt(x3)) + PoteriSplittera(Len(Gruppu(CInt(x3)))) + v1)
         If Vrem < f62 Then
             Vrem = f62
         End If
-        f62 = CDec(CallFunction(4) + zsMax(CInt(x4)) + CallFunction(Len(Gruppu(CInt(x4)))) + v1)
+        f62 = CDec(PoteriSplittera(4) + zsMax(CInt(x4)) + PoteriSplittera(Len(Gruppu(CInt(x4)))) + v1)
         If Vrem < f62 Then
             Vrem = f62
         End If
-        f62 = CDec(CallFunction(4) + zsMax(CInt(x5)) + CallFunction(Len(Gruppu(CInt(x5)))) + v1)
+        f62 = CDec(PoteriSplittera(4) + zsMax(CInt(x5)) + PoteriSplittera(Len(Gruppu(CInt(x5)))) + v1)
         If Vrem < f62 Then
             Vrem = f62
         End If

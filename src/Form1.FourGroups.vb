@@ -9,44 +9,44 @@ Partial Public Class Form1
     Function Formula41(ByVal qw As Decimal)
         Dim Vrez As Decimal
         Vrez = 0
-        ' Layout 1 has one CallFunction(4) stage on every branch, so the branches differ only in
+        ' Layout 1 has one PoteriSplittera(4) stage on every branch, so the branches differ only in
         ' zsMax and their length term.
         If qw = 1 Then
-            ' Each branch path is the sum of four parts: its stage terms (CallFunction with 2, 3
-            ' or 4), zsMax for that branch, CallFunction of the branch box's character count, and
+            ' Each branch path is the sum of four parts: its stage terms (PoteriSplittera with 2, 3
+            ' or 4), zsMax for that branch, PoteriSplittera of the branch box's character count, and
             ' one v1 per stage. Branches 1 to 4 always pair zsMax(1) to zsMax(4) with TextBox11,
             ' TextBox14, TextBox15 and TextBox16 in that order.
-            Vrez = CallFunction(4) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            Vrez = PoteriSplittera(4) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             ' Branch 1 is assigned, not compared, so a larger Vrem kept from an earlier call
             ' cannot leak into this layout's maximum. Every block starts with this same
             ' first-assign step and must keep it.
             Vrem = Vrez
-            Vrez = CallFunction(4) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            Vrez = PoteriSplittera(4) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
             ' The comparison is strict, so on a tie the earlier branch stays, which holds the same
             ' value anyway. Branch values 10, 14, 12, 14 leave Vrem at 14.
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(4) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            Vrez = PoteriSplittera(4) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(4) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + v1
+            Vrez = PoteriSplittera(4) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
             ' Row 4 of zpRez and of zp is written the same way in all 24 layouts, with index 0 to
             ' 3 standing for branches 1 to 4.
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             ' For qw 1 the maximum goes in zpRez(3, 0). The two-level layouts 2, 3, 7, 11 and 15
             ' use zpRez(2, 0), and all other layouts use zpRez(1, 0). The rows a layout does not
             ' write keep the values from earlier calls.
             zpRez(3, 0) = Vrem
             ' Len returns the character count of the box text, not a number read from it. "250"
-            ' gives 3 and an empty box gives 0, so CallFunction(0) lands in zpRez(4, i) for an
+            ' gives 3 and an empty box gives 0, so PoteriSplittera(0) lands in zpRez(4, i) for an
             ' empty branch.
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -56,30 +56,30 @@ Partial Public Class Form1
             ' and 2 of zp stay as an earlier call left them.
             zp(3, 0) = 4
         End If
-        ' In layout 2 all four branches pass through the same two CallFunction(2) stages, so again
+        ' In layout 2 all four branches pass through the same two PoteriSplittera(2) stages, so again
         ' only zsMax and the length term separate them.
         If qw = 2 Then
             ' The multiplier of v1 must equal the number of stage terms in the same sum. There are
-            ' two CallFunction(2) terms here, so the sum uses 2 * v1. Keep the two in step
+            ' two PoteriSplittera(2) terms here, so the sum uses 2 * v1. Keep the two in step
             ' whenever a layout changes.
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(2, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -94,26 +94,26 @@ Partial Public Class Form1
             zp(2, 0) = 2
         End If
         If qw = 3 Then
-            ' Branch 1 has only the CallFunction(2) stage, while branches 2 to 4 add
-            ' CallFunction(3). That is why zp(3, 0) is 1 below and zp(3, 1) to zp(3, 3) are 3.
-            Vrez = CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            ' Branch 1 has only the PoteriSplittera(2) stage, while branches 2 to 4 add
+            ' PoteriSplittera(3). That is why zp(3, 0) is 1 below and zp(3, 1) to zp(3, 3) are 3.
+            Vrez = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(2, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -126,29 +126,29 @@ Partial Public Class Form1
             zp(2, 0) = 2
         End If
         ' Layouts 4 to 6, 8 to 10, 12 to 14 and 16 to 18 give the four branches 1, 2, 3 and 3
-        ' CallFunction(2) stages in some order. The twelve blocks cover each of the 12 possible
+        ' PoteriSplittera(2) stages in some order. The twelve blocks cover each of the 12 possible
         ' orderings exactly once. Here branches 1 to 4 have 1, 2, 3 and 3 stages.
         If qw = 4 Then
-            Vrez = CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            ' A three-stage branch adds three CallFunction(2) terms and 3 * v1. If v1 were 0.5,
+            ' A three-stage branch adds three PoteriSplittera(2) terms and 3 * v1. If v1 were 0.5,
             ' the v1 part alone would add 1.5 to this branch and 0.5 to branch 1.
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -167,29 +167,29 @@ Partial Public Class Form1
             zp(2, 1) = 2
             zp(2, 2) = 2.2D
             zp(2, 3) = 2.2D
-            ' zp(1, 0) is 2 in every three-level layout, matching the first CallFunction(2) stage
+            ' zp(1, 0) is 2 in every three-level layout, matching the first PoteriSplittera(2) stage
             ' that all four branches share.
             zp(1, 0) = 2
         End If
         If qw = 5 Then
-            Vrez = CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -206,24 +206,24 @@ Partial Public Class Form1
             zp(1, 0) = 2
         End If
         If qw = 6 Then
-            Vrez = CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -242,24 +242,24 @@ Partial Public Class Form1
         ' This layout has the same shape as layout 3, with the single-stage branch moved to branch
         ' 2. Hence zp(3, 1) is 1 below and the other three entries are 3.
         If qw = 7 Then
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(2, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -272,24 +272,24 @@ Partial Public Class Form1
             zp(2, 0) = 2
         End If
         If qw = 8 Then
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -308,24 +308,24 @@ Partial Public Class Form1
         ' Here branches 1 to 4 have 3, 1, 2 and 3 stages. The v1 multipliers 3, 1, 2 and 3 follow
         ' the same counts.
         If qw = 9 Then
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -342,24 +342,24 @@ Partial Public Class Form1
             zp(1, 0) = 2
         End If
         If qw = 10 Then
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -376,24 +376,24 @@ Partial Public Class Form1
             zp(1, 0) = 2
         End If
         If qw = 11 Then
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(2, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -406,24 +406,24 @@ Partial Public Class Form1
             zp(2, 0) = 2
         End If
         If qw = 12 Then
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -440,24 +440,24 @@ Partial Public Class Form1
             zp(1, 0) = 2
         End If
         If qw = 13 Then
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -474,24 +474,24 @@ Partial Public Class Form1
             zp(1, 0) = 2
         End If
         If qw = 14 Then
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -508,24 +508,24 @@ Partial Public Class Form1
             zp(1, 0) = 2
         End If
         If qw = 15 Then
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(3) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(2, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -539,24 +539,24 @@ Partial Public Class Form1
         End If
 
         If qw = 16 Then
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -573,24 +573,24 @@ Partial Public Class Form1
             zp(1, 0) = 2
         End If
         If qw = 17 Then
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -607,24 +607,24 @@ Partial Public Class Form1
             zp(1, 0) = 2
         End If
         If qw = 18 Then
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
-            Vrez = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 3 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + v1
+            Vrez = PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -640,28 +640,28 @@ Partial Public Class Form1
             zp(2, 3) = 1
             zp(1, 0) = 2
         End If
-        ' Layouts 19 to 24 start every branch with CallFunction(3) and add CallFunction(2) on
+        ' Layouts 19 to 24 start every branch with PoteriSplittera(3) and add PoteriSplittera(2) on
         ' exactly two branches. The pairs are 1 and 2 here, then 1 and 3, 2 and 3, 1 and 4, 2 and
         ' 4, and 3 and 4, so the six blocks cover each pair once.
         If qw = 19 Then
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -671,30 +671,30 @@ Partial Public Class Form1
             zp(3, 1) = 2
             zp(3, 2) = 1
             zp(3, 3) = 1
-            ' zp(2, 0) = 3 records the shared CallFunction(3) stage. zp(3, i) is 2 on the branches
+            ' zp(2, 0) = 3 records the shared PoteriSplittera(3) stage. zp(3, i) is 2 on the branches
             ' with the extra stage and 1 elsewhere. Row 1 of zp is not written in these layouts,
             ' even though the result goes to zpRez(1, 0).
             zp(2, 0) = 3
         End If
         If qw = 20 Then
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
-            Vrez = CallFunction(3) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -707,24 +707,24 @@ Partial Public Class Form1
             zp(2, 0) = 3
         End If
         If qw = 21 Then
-            Vrez = CallFunction(3) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -737,24 +737,24 @@ Partial Public Class Form1
             zp(2, 0) = 3
         End If
         If qw = 22 Then
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
-            Vrez = CallFunction(3) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -767,24 +767,24 @@ Partial Public Class Form1
             zp(2, 0) = 3
         End If
         If qw = 23 Then
-            Vrez = CallFunction(3) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -797,24 +797,24 @@ Partial Public Class Form1
             zp(2, 0) = 3
         End If
         If qw = 24 Then
-            Vrez = CallFunction(3) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
-            Vrez = CallFunction(3) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            Vrez = PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            Vrez = CallFunction(3) + CallFunction(2) + zsMax(4) + CallFunction(Len(TextBox16.Text)) + 2 * v1
+            Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(4) + PoteriSplittera(Len(TextBox16.Text)) + 2 * v1
             If Vrem < Vrez Then
                 Vrem = Vrez
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
-            zpRez(4, 3) = CallFunction(Len(TextBox16.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
+            zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
             zpRez(1, 0) = Vrem
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)

@@ -59,29 +59,29 @@ Partial Public Class Form1
         End If
     End Sub
     ''' <summary>
-    ''' Each branch total adds v1 once for every CallFunction stage ahead of zsMax. If a stage is
+    ''' Each branch total adds v1 once for every PoteriSplittera stage ahead of zsMax. If a stage is
     ''' added or removed, the v1 multiplier must change with it. x1..x5 index Gruppu and zsMax
     ''' directly, and the zp column is the index minus one.
     ''' </summary>
     Public Function Formula51(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
         Dim text3 As [Decimal] = 0
-        text3 = CallFunction(5) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + v1
+        text3 = PoteriSplittera(5) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + v1
         ' Vrem is seeded from the first branch rather than zero, so the maximum is right even if
         ' every total is negative. It is a shared field that keeps the result after the call.
         Vrem = text3
-        text3 = CallFunction(5) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + v1
+        text3 = PoteriSplittera(5) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(5) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + v1
+        text3 = PoteriSplittera(5) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(5) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + v1
+        text3 = PoteriSplittera(5) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(5) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        text3 = PoteriSplittera(5) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
@@ -104,23 +104,23 @@ Partial Public Class Form1
     End Function
     Public Function Formula52(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
         Dim text3 As [Decimal] = 0
-        text3 = CallFunction(2) + CallFunction(4) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 2 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
         Vrem = text3
-        text3 = CallFunction(2) + CallFunction(4) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 2 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(4) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 2 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(4) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 2 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
         ' The fifth branch passes through one stage fewer than the others, so it adds v1 only
         ' once.
-        text3 = CallFunction(2) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        text3 = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
@@ -145,21 +145,21 @@ Partial Public Class Form1
     End Function
     Public Function Formula53(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
         Dim text3 As [Decimal] = 0
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(3) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 3 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
         Vrem = text3
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(3) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 3 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(3) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 3 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 3 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(2) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 2 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        text3 = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
@@ -190,21 +190,21 @@ Partial Public Class Form1
     End Function
     Public Function Formula54(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
         Dim text3 As [Decimal] = 0
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 4 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 4 * v1
         Vrem = text3
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 4 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 4 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 3 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 3 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(2) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 2 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        text3 = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
@@ -242,21 +242,21 @@ Partial Public Class Form1
     ''' </summary>
     Public Function Formula55(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
         Dim text3 As [Decimal] = 0
-        text3 = CallFunction(3) + CallFunction(3) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 2 * v1
+        text3 = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
         Vrem = text3
-        text3 = CallFunction(3) + CallFunction(3) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 2 * v1
+        text3 = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(3) + CallFunction(3) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 2 * v1
+        text3 = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(3) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + v1
+        text3 = PoteriSplittera(3) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(3) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        text3 = PoteriSplittera(3) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
@@ -285,21 +285,21 @@ Partial Public Class Form1
     ''' </summary>
     Public Function Formula56(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
         Dim text3 As [Decimal] = 0
-        text3 = CallFunction(3) + CallFunction(2) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 2 * v1
+        text3 = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
         Vrem = text3
-        text3 = CallFunction(3) + CallFunction(2) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 2 * v1
+        text3 = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(3) + CallFunction(2) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 2 * v1
+        text3 = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(3) + CallFunction(2) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 2 * v1
+        text3 = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(3) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        text3 = PoteriSplittera(3) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
@@ -328,21 +328,21 @@ Partial Public Class Form1
     ''' </summary>
     Public Function Formula57(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
         Dim text3 As [Decimal] = 0
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 3 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
         Vrem = text3
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 3 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 3 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 3 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 3 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 3 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + v1
+        text3 = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
@@ -376,21 +376,21 @@ Partial Public Class Form1
     ''' </summary>
     Public Function Formula58(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
         Dim text3 As [Decimal] = 0
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x1) + CallFunction(Len(Gruppu(x1))) + 3 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
         Vrem = text3
-        text3 = CallFunction(2) + CallFunction(2) + CallFunction(2) + zsMax(x2) + CallFunction(Len(Gruppu(x2))) + 3 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(2) + zsMax(x3) + CallFunction(Len(Gruppu(x3))) + 2 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(2) + zsMax(x4) + CallFunction(Len(Gruppu(x4))) + 2 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If
-        text3 = CallFunction(2) + CallFunction(2) + zsMax(x5) + CallFunction(Len(Gruppu(x5))) + 2 * v1
+        text3 = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + 2 * v1
         If (Vrem < text3) Then
             Vrem = text3
         End If

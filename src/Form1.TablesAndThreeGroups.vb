@@ -41,7 +41,7 @@ Partial Public Class Form1
     ''' Maps a splitter fan-out of 2 to 10 to the loss typed in TextBox26 to TextBox34. A fan-out of
     ''' 1, or any other value, gives 0.
     ''' </summary>
-    Public Function CallFunction(ByVal KolichVolokon As Decimal)
+    Public Function PoteriSplittera(ByVal KolichVolokon As Decimal)
 
         Dim rrez As Decimal = 0
         If KolichVolokon = 1 Then
@@ -75,7 +75,7 @@ Partial Public Class Form1
             rrez = TextVChislo(TextBox34.Text)
         End If
 
-        CallFunction = rrez
+        PoteriSplittera = rrez
     End Function
     ''' <summary>
     ''' qw selects one of four layouts. Each layout builds three branch totals and returns the
@@ -87,19 +87,19 @@ Partial Public Class Form1
         If qw = 1 Then
             ' The character count of TextBox11, not its numeric value, picks the final splitter
             ' loss, so empty text gives 0.
-            duh = CallFunction(3) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            duh = PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = duh
-            duh = CallFunction(3) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            duh = PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
             If Vrem < duh Then
                 Vrem = duh
             End If
-            duh = CallFunction(3) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            duh = PoteriSplittera(3) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
             If Vrem < duh Then
                 Vrem = duh
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
             ' Layout 1 stores its worst total in column 3, while the other layouts use column 2.
             zpRez(3, 0) = Vrem
 
@@ -110,21 +110,21 @@ Partial Public Class Form1
         End If
 
         If qw = 2 Then
-            duh = CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            duh = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = duh
             ' With a 2-way loss of 3.5, zsMax(2) of 1.2, a final loss of 7 and v1 of 0.5, this
             ' branch is 3.5 + 3.5 + 1.2 + 7 + 1 = 16.2.
-            duh = CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < duh Then
                 Vrem = duh
             End If
-            duh = CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < duh Then
                 Vrem = duh
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
 
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -137,21 +137,21 @@ Partial Public Class Form1
 
         End If
         If qw = 3 Then
-            duh = CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = duh
 
-            duh = CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            duh = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
             If Vrem < duh Then
                 Vrem = duh
             End If
 
-            duh = CallFunction(2) + CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + 2 * v1
+            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
             If Vrem < duh Then
                 Vrem = duh
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
 
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)
@@ -163,19 +163,19 @@ Partial Public Class Form1
             zpRez(2, 0) = Vrem
         End If
         If qw = 4 Then
-            duh = CallFunction(2) + CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = duh
-            duh = CallFunction(2) + CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             If Vrem < duh Then
                 Vrem = duh
             End If
-            duh = CallFunction(2) + zsMax(3) + CallFunction(Len(TextBox15.Text)) + v1
+            duh = PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
             If Vrem < duh Then
                 Vrem = duh
             End If
-            zpRez(4, 0) = CallFunction(Len(TextBox11.Text))
-            zpRez(4, 1) = CallFunction(Len(TextBox14.Text))
-            zpRez(4, 2) = CallFunction(Len(TextBox15.Text))
+            zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
+            zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
+            zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
 
             zp(4, 0) = Len(TextBox11.Text)
             zp(4, 1) = Len(TextBox14.Text)

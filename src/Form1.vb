@@ -258,7 +258,7 @@ Partial Public Class Form1
             ' numeric value. An empty entry gives 0.
             zp(4, 0) = Len(TextBox11.Text)
 
-            zpRez(4, 0) = zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
+            zpRez(4, 0) = zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             zpRezult = zpRez(4, 0)
             TextBox18.Text = zpRezult
 
@@ -273,15 +273,15 @@ Partial Public Class Form1
 
             zp(3, 0) = 2
 
-            zpRez(4, 0) = zsMax(1) + CallFunction(Len(TextBox11.Text)) + v1
-            zpRez(4, 1) = zsMax(2) + CallFunction(Len(TextBox14.Text)) + v1
+            zpRez(4, 0) = zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
+            zpRez(4, 1) = zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
 
-            ' Each of the two groups costs CallFunction(2) + its zsMax + CallFunction(entry
+            ' Each of the two groups costs PoteriSplittera(2) + its zsMax + PoteriSplittera(entry
             ' length) + 2 * v1. The larger of the two sums is kept as the result.
-            zpRezVrem = CallFunction(2) + zsMax(1) + CallFunction(Len(TextBox11.Text)) + 2 * v1
+            zpRezVrem = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
 
-            If zpRezVrem < CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1 Then
-                zpRezVrem = CallFunction(2) + zsMax(2) + CallFunction(Len(TextBox14.Text)) + 2 * v1
+            If zpRezVrem < PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1 Then
+                zpRezVrem = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
             End If
 
             zpRez(3, 0) = zpRezVrem
