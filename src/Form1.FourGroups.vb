@@ -1,17 +1,17 @@
 Partial Public Class Form1
     ''' <summary>
-    ''' Returns the largest of the four branch path values for layout qw and fills zp and zpRez for
+    ''' Returns the largest of the four branch path values for layout Skhema and fills zp and zpRez for
     ''' display. The function is declared without As, so the result comes back as Object holding the
-    ''' value of the Vrem field. qw must be a whole number from 1 to 24. Any other value, including
+    ''' value of the Vrem field. Skhema must be a whole number from 1 to 24. Any other value, including
     ''' a fraction such as 4.5, matches no block: nothing is written and the Vrem left by an earlier
     ''' call is returned.
     ''' </summary>
-    Function Formula41(ByVal qw As Decimal)
+    Function Formula41(ByVal Skhema As Decimal)
         Dim Vrez As Decimal
         Vrez = 0
         ' Layout 1 has one PoteriSplittera(4) stage on every branch, so the branches differ only in
         ' zsMax and their length term.
-        If qw = 1 Then
+        If Skhema = 1 Then
             ' Each branch path is the sum of four parts: its stage terms (PoteriSplittera with 2, 3
             ' or 4), zsMax for that branch, PoteriSplittera of the branch box's character count, and
             ' one v1 per stage. Branches 1 to 4 always pair zsMax(1) to zsMax(4) with TextBox11,
@@ -41,7 +41,7 @@ Partial Public Class Form1
             zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
             zpRez(4, 2) = PoteriSplittera(Len(TextBox15.Text))
             zpRez(4, 3) = PoteriSplittera(Len(TextBox16.Text))
-            ' For qw 1 the maximum goes in zpRez(3, 0). The two-level layouts 2, 3, 7, 11 and 15
+            ' For Skhema 1 the maximum goes in zpRez(3, 0). The two-level layouts 2, 3, 7, 11 and 15
             ' use zpRez(2, 0), and all other layouts use zpRez(1, 0). The rows a layout does not
             ' write keep the values from earlier calls.
             zpRez(3, 0) = Vrem
@@ -58,7 +58,7 @@ Partial Public Class Form1
         End If
         ' In layout 2 all four branches pass through the same two PoteriSplittera(2) stages, so again
         ' only zsMax and the length term separate them.
-        If qw = 2 Then
+        If Skhema = 2 Then
             ' The multiplier of v1 must equal the number of stage terms in the same sum. There are
             ' two PoteriSplittera(2) terms here, so the sum uses 2 * v1. Keep the two in step
             ' whenever a layout changes.
@@ -93,7 +93,7 @@ Partial Public Class Form1
             zp(3, 3) = 2
             zp(2, 0) = 2
         End If
-        If qw = 3 Then
+        If Skhema = 3 Then
             ' Branch 1 has only the PoteriSplittera(2) stage, while branches 2 to 4 add
             ' PoteriSplittera(3). That is why zp(3, 0) is 1 below and zp(3, 1) to zp(3, 3) are 3.
             Vrez = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
@@ -128,7 +128,7 @@ Partial Public Class Form1
         ' Layouts 4 to 6, 8 to 10, 12 to 14 and 16 to 18 give the four branches 1, 2, 3 and 3
         ' PoteriSplittera(2) stages in some order. The twelve blocks cover each of the 12 possible
         ' orderings exactly once. Here branches 1 to 4 have 1, 2, 3 and 3 stages.
-        If qw = 4 Then
+        If Skhema = 4 Then
             Vrez = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
@@ -171,7 +171,7 @@ Partial Public Class Form1
             ' that all four branches share.
             zp(1, 0) = 2
         End If
-        If qw = 5 Then
+        If Skhema = 5 Then
             Vrez = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
@@ -205,7 +205,7 @@ Partial Public Class Form1
             zp(2, 3) = 2.2D
             zp(1, 0) = 2
         End If
-        If qw = 6 Then
+        If Skhema = 6 Then
             Vrez = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
@@ -241,7 +241,7 @@ Partial Public Class Form1
         End If
         ' This layout has the same shape as layout 3, with the single-stage branch moved to branch
         ' 2. Hence zp(3, 1) is 1 below and the other three entries are 3.
-        If qw = 7 Then
+        If Skhema = 7 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
@@ -271,7 +271,7 @@ Partial Public Class Form1
             zp(3, 3) = 3
             zp(2, 0) = 2
         End If
-        If qw = 8 Then
+        If Skhema = 8 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
@@ -307,7 +307,7 @@ Partial Public Class Form1
         End If
         ' Here branches 1 to 4 have 3, 1, 2 and 3 stages. The v1 multipliers 3, 1, 2 and 3 follow
         ' the same counts.
-        If qw = 9 Then
+        If Skhema = 9 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
@@ -341,7 +341,7 @@ Partial Public Class Form1
             zp(2, 3) = 2.2D
             zp(1, 0) = 2
         End If
-        If qw = 10 Then
+        If Skhema = 10 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
@@ -375,7 +375,7 @@ Partial Public Class Form1
             zp(2, 3) = 2
             zp(1, 0) = 2
         End If
-        If qw = 11 Then
+        If Skhema = 11 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
@@ -405,7 +405,7 @@ Partial Public Class Form1
             zp(3, 3) = 3
             zp(2, 0) = 2
         End If
-        If qw = 12 Then
+        If Skhema = 12 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
@@ -439,7 +439,7 @@ Partial Public Class Form1
             zp(2, 3) = 2.2D
             zp(1, 0) = 2
         End If
-        If qw = 13 Then
+        If Skhema = 13 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
@@ -473,7 +473,7 @@ Partial Public Class Form1
             zp(2, 3) = 2.2D
             zp(1, 0) = 2
         End If
-        If qw = 14 Then
+        If Skhema = 14 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
@@ -507,7 +507,7 @@ Partial Public Class Form1
             zp(2, 3) = 2
             zp(1, 0) = 2
         End If
-        If qw = 15 Then
+        If Skhema = 15 Then
             Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
@@ -538,7 +538,7 @@ Partial Public Class Form1
             zp(2, 0) = 2
         End If
 
-        If qw = 16 Then
+        If Skhema = 16 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
@@ -572,7 +572,7 @@ Partial Public Class Form1
             zp(2, 3) = 1
             zp(1, 0) = 2
         End If
-        If qw = 17 Then
+        If Skhema = 17 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
@@ -606,7 +606,7 @@ Partial Public Class Form1
             zp(2, 3) = 1
             zp(1, 0) = 2
         End If
-        If qw = 18 Then
+        If Skhema = 18 Then
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 3 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 3 * v1
@@ -643,7 +643,7 @@ Partial Public Class Form1
         ' Layouts 19 to 24 start every branch with PoteriSplittera(3) and add PoteriSplittera(2) on
         ' exactly two branches. The pairs are 1 and 2 here, then 1 and 3, 2 and 3, 1 and 4, 2 and
         ' 4, and 3 and 4, so the six blocks cover each pair once.
-        If qw = 19 Then
+        If Skhema = 19 Then
             Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
@@ -676,7 +676,7 @@ Partial Public Class Form1
             ' even though the result goes to zpRez(1, 0).
             zp(2, 0) = 3
         End If
-        If qw = 20 Then
+        If Skhema = 20 Then
             Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
@@ -706,7 +706,7 @@ Partial Public Class Form1
             zp(3, 3) = 1
             zp(2, 0) = 3
         End If
-        If qw = 21 Then
+        If Skhema = 21 Then
             Vrez = PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
             Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
@@ -736,7 +736,7 @@ Partial Public Class Form1
             zp(3, 3) = 1
             zp(2, 0) = 3
         End If
-        If qw = 22 Then
+        If Skhema = 22 Then
             Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
             Vrem = Vrez
             Vrez = PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
@@ -766,7 +766,7 @@ Partial Public Class Form1
             zp(3, 3) = 2
             zp(2, 0) = 3
         End If
-        If qw = 23 Then
+        If Skhema = 23 Then
             Vrez = PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
             Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
@@ -796,7 +796,7 @@ Partial Public Class Form1
             zp(3, 3) = 2
             zp(2, 0) = 3
         End If
-        If qw = 24 Then
+        If Skhema = 24 Then
             Vrez = PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
             Vrem = Vrez
             Vrez = PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1

@@ -367,11 +367,11 @@ Partial Public Class Form1
             zsMax(2) = z(i, 0)
             zsn = 2
         End If
-        Dim zsss, zss, zss2, zss1 As String
-        zsss = ""
-        zss = ""
-        zss2 = ""
-        zss1 = ""
+        Dim gruppa1, gruppa2, gruppa4, gruppa3 As String
+        gruppa1 = ""
+        gruppa2 = ""
+        gruppa4 = ""
+        gruppa3 = ""
         ' Marked taken before the scan, and the scan also steps over l = i, so the seed is never
         ' compared with itself. With no free reading left, i is 10 and there is nothing to scan.
         Svobodnue(i) = 0
@@ -390,7 +390,7 @@ Partial Public Class Form1
                     Dim g, p0 As Integer
                     g = 0
                     p0 = 0
-                    zsss = ""
+                    gruppa1 = ""
                     ' The reading belongs to an earlier group and moves only if it is strictly
                     ' closer to this seed. Example with tolerance 0.5 and readings 10, 10.4, 10.7:
                     ' group 1 is "01" with zx(1) = 0.4. Seed 10.7 is 0.3 from 10.4, so reading 1
@@ -404,7 +404,7 @@ Partial Public Class Form1
                             g = g + 1
                             If Mid(TextBox11.Text, g, 1) <> "" Then
                                 If CInt(Mid(TextBox11.Text, g, 1)) <> l Then
-                                    zsss = zsss + Mid(TextBox11.Text, g, 1)
+                                    gruppa1 = gruppa1 + Mid(TextBox11.Text, g, 1)
                                 End If
                             End If
                         End While
@@ -413,18 +413,18 @@ Partial Public Class Form1
                         ' Group 1's highest value is worked out again from its remaining members.
                         ' TextBox21 changes only when a positive maximum is found.
                         zsMax(1) = 0
-                        While g < Len(zsss)
+                        While g < Len(gruppa1)
                             g = g + 1
                             ' The one-character digit is used directly as the row index of z.
-                            If z(Mid(zsss, g, 1), 0) > zsMax(1) Then
-                                zsMax(1) = z(Mid(zsss, g, 1), 0)
+                            If z(Mid(gruppa1, g, 1), 0) > zsMax(1) Then
+                                zsMax(1) = z(Mid(gruppa1, g, 1), 0)
                                 If zsMax(1) <> 0 Then
                                     TextBox21.Text = zsMax(1)
                                 End If
                             End If
                         End While
 
-                        TextBox11.Text = zsss
+                        TextBox11.Text = gruppa1
                         ' Storing the new, smaller distance means a later group must be closer
                         ' still to take this reading.
                         zx(l) = Math.Abs(z(i, 0) - z(l, 0))
@@ -468,8 +468,8 @@ Partial Public Class Form1
                 Else
                     Dim g, p0 As Integer
                     g = 0
-                    zsss = ""
-                    zss = ""
+                    gruppa1 = ""
+                    gruppa2 = ""
                     ' Group 3 may take readings from either group 1 or group 2. The reading is
                     ' removed from both strings, and a string that does not hold it is unchanged.
                     If Math.Abs(z(i, 0) - z(l, 0)) < zx(l) Then
@@ -477,12 +477,12 @@ Partial Public Class Form1
                             g = g + 1
                             If Mid(TextBox11.Text, g, 1) <> "" Then
                                 If CInt(Mid(TextBox11.Text, g, 1)) <> l Then
-                                    zsss = zsss + Mid(TextBox11.Text, g, 1)
+                                    gruppa1 = gruppa1 + Mid(TextBox11.Text, g, 1)
                                 End If
                             End If
                             If Mid(TextBox14.Text, g, 1) <> "" Then
                                 If CInt(Mid(TextBox14.Text, g, 1)) <> l Then
-                                    zss = zss + Mid(TextBox14.Text, g, 1)
+                                    gruppa2 = gruppa2 + Mid(TextBox14.Text, g, 1)
                                 End If
                             End If
                         End While
@@ -492,10 +492,10 @@ Partial Public Class Form1
                         ' out again from their new member strings.
                         g = 0
                         zsMax(1) = 0
-                        While g < Len(zsss)
+                        While g < Len(gruppa1)
                             g = g + 1
-                            If z(Mid(zsss, g, 1), 0) > zsMax(1) Then
-                                zsMax(1) = z(Mid(zsss, g, 1), 0)
+                            If z(Mid(gruppa1, g, 1), 0) > zsMax(1) Then
+                                zsMax(1) = z(Mid(gruppa1, g, 1), 0)
                                 If zsMax(1) <> 0 Then
                                     TextBox21.Text = zsMax(1)
                                 End If
@@ -505,10 +505,10 @@ Partial Public Class Form1
 
                         g = 0
                         zsMax(2) = 0
-                        While g < Len(zss)
+                        While g < Len(gruppa2)
                             g = g + 1
-                            If z(Mid(zss, g, 1), 0) > zsMax(2) Then
-                                zsMax(2) = z(Mid(zss, g, 1), 0)
+                            If z(Mid(gruppa2, g, 1), 0) > zsMax(2) Then
+                                zsMax(2) = z(Mid(gruppa2, g, 1), 0)
                                 If zsMax(2) <> 0 Then
                                     TextBox22.Text = zsMax(2)
                                 End If
@@ -517,8 +517,8 @@ Partial Public Class Form1
 
                         ' The earlier groups are rewritten first, and the reading is then appended
                         ' to this group.
-                        TextBox11.Text = zsss
-                        TextBox14.Text = zss
+                        TextBox11.Text = gruppa1
+                        TextBox14.Text = gruppa2
                         zx(l) = Math.Abs(z(i, 0) - z(l, 0))
 
                         TextBox15.Text = TextBox15.Text & z(l, 1)
@@ -562,26 +562,26 @@ Partial Public Class Form1
                 Else
                     Dim g, p0 As Integer
                     g = 0
-                    zsss = ""
-                    zss = ""
-                    zss1 = ""
+                    gruppa1 = ""
+                    gruppa2 = ""
+                    gruppa3 = ""
                     If Math.Abs(z(i, 0) - z(l, 0)) < zx(l) Then
                         ' Group 4 scans all three earlier groups for the reading it takes.
                         While g < 10
                             g = g + 1
                             If Mid(TextBox11.Text, g, 1) <> "" Then
                                 If CInt(Mid(TextBox11.Text, g, 1)) <> l Then
-                                    zsss = zsss + Mid(TextBox11.Text, g, 1)
+                                    gruppa1 = gruppa1 + Mid(TextBox11.Text, g, 1)
                                 End If
                             End If
                             If Mid(TextBox14.Text, g, 1) <> "" Then
                                 If CInt(Mid(TextBox14.Text, g, 1)) <> l Then
-                                    zss = zss + Mid(TextBox14.Text, g, 1)
+                                    gruppa2 = gruppa2 + Mid(TextBox14.Text, g, 1)
                                 End If
                             End If
                             If Mid(TextBox15.Text, g, 1) <> "" Then
                                 If CInt(Mid(TextBox15.Text, g, 1)) <> l Then
-                                    zss1 = zss1 + Mid(TextBox15.Text, g, 1)
+                                    gruppa3 = gruppa3 + Mid(TextBox15.Text, g, 1)
                                 End If
                             End If
                         End While
@@ -589,10 +589,10 @@ Partial Public Class Form1
                         ' is removed.
                         g = 0
                         zsMax(1) = 0
-                        While g < Len(zsss)
+                        While g < Len(gruppa1)
                             g = g + 1
-                            If z(Mid(zsss, g, 1), 0) > zsMax(1) Then
-                                zsMax(1) = z(Mid(zsss, g, 1), 0)
+                            If z(Mid(gruppa1, g, 1), 0) > zsMax(1) Then
+                                zsMax(1) = z(Mid(gruppa1, g, 1), 0)
                                 If zsMax(1) <> 0 Then
                                     TextBox21.Text = zsMax(1)
                                 End If
@@ -601,10 +601,10 @@ Partial Public Class Form1
 
                         g = 0
                         zsMax(2) = 0
-                        While g < Len(zss)
+                        While g < Len(gruppa2)
                             g = g + 1
-                            If z(Mid(zss, g, 1), 0) > zsMax(2) Then
-                                zsMax(2) = z(Mid(zss, g, 1), 0)
+                            If z(Mid(gruppa2, g, 1), 0) > zsMax(2) Then
+                                zsMax(2) = z(Mid(gruppa2, g, 1), 0)
                                 If zsMax(2) <> 0 Then
                                     TextBox22.Text = zsMax(2)
                                 End If
@@ -614,19 +614,19 @@ Partial Public Class Form1
 
                         g = 0
                         zsMax(3) = 0
-                        While g < Len(zss1)
+                        While g < Len(gruppa3)
                             g = g + 1
-                            If z(Mid(zss1, g, 1), 0) > zsMax(3) Then
-                                zsMax(3) = z(Mid(zss1, g, 1), 0)
+                            If z(Mid(gruppa3, g, 1), 0) > zsMax(3) Then
+                                zsMax(3) = z(Mid(gruppa3, g, 1), 0)
                                 If zsMax(3) <> 0 Then
                                     TextBox23.Text = zsMax(3)
                                 End If
                             End If
                         End While
 
-                        TextBox11.Text = zsss
-                        TextBox14.Text = zss
-                        TextBox15.Text = zss1
+                        TextBox11.Text = gruppa1
+                        TextBox14.Text = gruppa2
+                        TextBox15.Text = gruppa3
                         zx(l) = Math.Abs(z(i, 0) - z(l, 0))
                         TextBox16.Text = TextBox16.Text & z(l, 1)
                         If z(l, 0) > zsMax(4) Then zsMax(4) = z(l, 0)
@@ -670,10 +670,10 @@ Partial Public Class Form1
                 Else
                     Dim g, p0 As Integer
                     g = 0
-                    zsss = ""
-                    zss = ""
-                    zss1 = ""
-                    zss2 = ""
+                    gruppa1 = ""
+                    gruppa2 = ""
+                    gruppa3 = ""
+                    gruppa4 = ""
                     If Math.Abs(z(i, 0) - z(l, 0)) < zx(l) Then
                         ' Group 5 removes the reading from whichever of the four earlier groups
                         ' holds it.
@@ -681,31 +681,31 @@ Partial Public Class Form1
                             g = g + 1
                             If Mid(TextBox11.Text, g, 1) <> "" Then
                                 If CInt(Mid(TextBox11.Text, g, 1)) <> l Then
-                                    zsss = zsss + Mid(TextBox11.Text, g, 1)
+                                    gruppa1 = gruppa1 + Mid(TextBox11.Text, g, 1)
                                 End If
                             End If
                             If Mid(TextBox14.Text, g, 1) <> "" Then
                                 If CInt(Mid(TextBox14.Text, g, 1)) <> l Then
-                                    zss = zss + Mid(TextBox14.Text, g, 1)
+                                    gruppa2 = gruppa2 + Mid(TextBox14.Text, g, 1)
                                 End If
                             End If
                             If Mid(TextBox15.Text, g, 1) <> "" Then
                                 If CInt(Mid(TextBox15.Text, g, 1)) <> l Then
-                                    zss1 = zss1 + Mid(TextBox15.Text, g, 1)
+                                    gruppa3 = gruppa3 + Mid(TextBox15.Text, g, 1)
                                 End If
                             End If
                             If Mid(TextBox16.Text, g, 1) <> "" Then
                                 If CInt(Mid(TextBox16.Text, g, 1)) <> l Then
-                                    zss2 = zss2 + Mid(TextBox16.Text, g, 1)
+                                    gruppa4 = gruppa4 + Mid(TextBox16.Text, g, 1)
                                 End If
                             End If
                         End While
                         g = 0
                         zsMax(1) = 0
-                        While g < Len(zsss)
+                        While g < Len(gruppa1)
                             g = g + 1
-                            If z(Mid(zsss, g, 1), 0) > zsMax(1) Then
-                                zsMax(1) = z(Mid(zsss, g, 1), 0)
+                            If z(Mid(gruppa1, g, 1), 0) > zsMax(1) Then
+                                zsMax(1) = z(Mid(gruppa1, g, 1), 0)
                                 If zsMax(1) <> 0 Then
                                     TextBox21.Text = zsMax(1)
                                 End If
@@ -714,10 +714,10 @@ Partial Public Class Form1
 
                         g = 0
                         zsMax(2) = 0
-                        While g < Len(zss)
+                        While g < Len(gruppa2)
                             g = g + 1
-                            If z(Mid(zss, g, 1), 0) > zsMax(2) Then
-                                zsMax(2) = z(Mid(zss, g, 1), 0)
+                            If z(Mid(gruppa2, g, 1), 0) > zsMax(2) Then
+                                zsMax(2) = z(Mid(gruppa2, g, 1), 0)
                                 If zsMax(2) <> 0 Then
                                     TextBox22.Text = zsMax(2)
                                 End If
@@ -727,10 +727,10 @@ Partial Public Class Form1
 
                         g = 0
                         zsMax(3) = 0
-                        While g < Len(zss1)
+                        While g < Len(gruppa3)
                             g = g + 1
-                            If z(Mid(zss1, g, 1), 0) > zsMax(3) Then
-                                zsMax(3) = z(Mid(zss1, g, 1), 0)
+                            If z(Mid(gruppa3, g, 1), 0) > zsMax(3) Then
+                                zsMax(3) = z(Mid(gruppa3, g, 1), 0)
                                 If zsMax(3) <> 0 Then
                                     TextBox23.Text = zsMax(3)
                                 End If
@@ -739,10 +739,10 @@ Partial Public Class Form1
 
                         g = 0
                         zsMax(4) = 0
-                        While g < Len(zss2)
+                        While g < Len(gruppa4)
                             g = g + 1
-                            If z(Mid(zss2, g, 1), 0) > zsMax(4) Then
-                                zsMax(4) = z(Mid(zss2, g, 1), 0)
+                            If z(Mid(gruppa4, g, 1), 0) > zsMax(4) Then
+                                zsMax(4) = z(Mid(gruppa4, g, 1), 0)
                                 If zsMax(4) <> 0 Then
                                     TextBox24.Text = zsMax(4)
                                 End If
@@ -750,10 +750,10 @@ Partial Public Class Form1
                         End While
 
                         ' All four earlier groups are rewritten before the reading joins group 5.
-                        TextBox11.Text = zsss
-                        TextBox14.Text = zss
-                        TextBox15.Text = zss1
-                        TextBox16.Text = zss2
+                        TextBox11.Text = gruppa1
+                        TextBox14.Text = gruppa2
+                        TextBox15.Text = gruppa3
+                        TextBox16.Text = gruppa4
                         zx(l) = Math.Abs(z(i, 0) - z(l, 0))
                         TextBox17.Text = TextBox17.Text & z(l, 1)
                         If z(l, 0) > zsMax(5) Then zsMax(5) = z(l, 0)

@@ -64,26 +64,26 @@ Partial Public Class Form1
     ''' directly, and the zp column is the index minus one.
     ''' </summary>
     Public Function Formula51(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim text3 As [Decimal] = 0
-        text3 = PoteriSplittera(5) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + v1
+        Dim Vrez As [Decimal] = 0
+        Vrez = PoteriSplittera(5) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + v1
         ' Vrem is seeded from the first branch rather than zero, so the maximum is right even if
         ' every total is negative. It is a shared field that keeps the result after the call.
-        Vrem = text3
-        text3 = PoteriSplittera(5) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrem = Vrez
+        Vrez = PoteriSplittera(5) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(5) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(5) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(5) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(5) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(5) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(5) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
         ' Rows of zp that a formula does not write keep values from any earlier formula call.
         zpRez(1, 0) = Vrem
@@ -103,26 +103,26 @@ Partial Public Class Form1
         Return Vrem
     End Function
     Public Function Formula52(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim text3 As [Decimal] = 0
-        text3 = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
-        Vrem = text3
-        text3 = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Dim Vrez As [Decimal] = 0
+        Vrez = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
+        Vrem = Vrez
+        Vrez = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
         ' The fifth branch passes through one stage fewer than the others, so it adds v1 only
         ' once.
-        text3 = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
         zpRez(1, 0) = Vrem
         zp(4, x1 - 1) = Len(Gruppu(x1))
@@ -144,24 +144,24 @@ Partial Public Class Form1
         Return Vrem
     End Function
     Public Function Formula53(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim text3 As [Decimal] = 0
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
-        Vrem = text3
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Dim Vrez As [Decimal] = 0
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
+        Vrem = Vrez
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 3 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 3 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
         zpRez(1, 0) = Vrem
         zp(4, x1 - 1) = Len(Gruppu(x1))
@@ -189,24 +189,24 @@ Partial Public Class Form1
         Return Vrem
     End Function
     Public Function Formula54(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim text3 As [Decimal] = 0
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 4 * v1
-        Vrem = text3
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 4 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Dim Vrez As [Decimal] = 0
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 4 * v1
+        Vrem = Vrez
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 4 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 3 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 3 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
         zpRez(1, 0) = Vrem
         zp(4, x1 - 1) = Len(Gruppu(x1))
@@ -241,24 +241,24 @@ Partial Public Class Form1
     ''' The tree is a 1x3 root; one port feeds a 1x3 to x1, x2, x3, and x4, x5 hang on the root.
     ''' </summary>
     Public Function Formula55(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim text3 As [Decimal] = 0
-        text3 = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
-        Vrem = text3
-        text3 = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Dim Vrez As [Decimal] = 0
+        Vrez = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
+        Vrem = Vrez
+        Vrez = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(3) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(3) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(3) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(3) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
         zpRez(1, 0) = Vrem
         zp(4, x1 - 1) = Len(Gruppu(x1))
@@ -284,24 +284,24 @@ Partial Public Class Form1
     ''' the root.
     ''' </summary>
     Public Function Formula56(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim text3 As [Decimal] = 0
-        text3 = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
-        Vrem = text3
-        text3 = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Dim Vrez As [Decimal] = 0
+        Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
+        Vrem = Vrez
+        Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(3) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(3) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
         zpRez(1, 0) = Vrem
         zp(4, x1 - 1) = Len(Gruppu(x1))
@@ -327,24 +327,24 @@ Partial Public Class Form1
     ''' to x3, x4, and x5 hangs on the root.
     ''' </summary>
     Public Function Formula57(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim text3 As [Decimal] = 0
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
-        Vrem = text3
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Dim Vrez As [Decimal] = 0
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
+        Vrem = Vrez
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 3 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 3 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 3 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 3 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
         zpRez(1, 0) = Vrem
         zp(4, x1 - 1) = Len(Gruppu(x1))
@@ -375,24 +375,24 @@ Partial Public Class Form1
     ''' the other port feeds a 1x2 to x4, x5.
     ''' </summary>
     Public Function Formula58(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim text3 As [Decimal] = 0
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
-        Vrem = text3
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Dim Vrez As [Decimal] = 0
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
+        Vrem = Vrez
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x3) + PoteriSplittera(Len(Gruppu(x3))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x4) + PoteriSplittera(Len(Gruppu(x4))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
-        text3 = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + 2 * v1
-        If (Vrem < text3) Then
-            Vrem = text3
+        Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x5) + PoteriSplittera(Len(Gruppu(x5))) + 2 * v1
+        If (Vrem < Vrez) Then
+            Vrem = Vrez
         End If
         zpRez(1, 0) = Vrem
         zp(4, x1 - 1) = Len(Gruppu(x1))

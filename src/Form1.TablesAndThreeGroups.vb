@@ -78,24 +78,24 @@ Partial Public Class Form1
         PoteriSplittera = rrez
     End Function
     ''' <summary>
-    ''' qw selects one of four layouts. Each layout builds three branch totals and returns the
-    ''' largest. Any other qw leaves Vrem unchanged and returns it.
+    ''' Skhema selects one of four layouts. Each layout builds three branch totals and returns the
+    ''' largest. Any other Skhema leaves Vrem unchanged and returns it.
     ''' </summary>
-    Public Function Formula31(ByVal qw As Decimal)
-        Dim duh As Decimal = 0
+    Public Function Formula31(ByVal Skhema As Decimal)
+        Dim Vrez As Decimal = 0
 
-        If qw = 1 Then
+        If Skhema = 1 Then
             ' The character count of TextBox11, not its numeric value, picks the final splitter
             ' loss, so empty text gives 0.
-            duh = PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
-            Vrem = duh
-            duh = PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
-            If Vrem < duh Then
-                Vrem = duh
+            Vrez = PoteriSplittera(3) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
+            Vrem = Vrez
+            Vrez = PoteriSplittera(3) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
+            If Vrem < Vrez Then
+                Vrem = Vrez
             End If
-            duh = PoteriSplittera(3) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
-            If Vrem < duh Then
-                Vrem = duh
+            Vrez = PoteriSplittera(3) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
+            If Vrem < Vrez Then
+                Vrem = Vrez
             End If
             zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
             zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
@@ -109,18 +109,18 @@ Partial Public Class Form1
             zp(3, 0) = 3
         End If
 
-        If qw = 2 Then
-            duh = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
-            Vrem = duh
+        If Skhema = 2 Then
+            Vrez = PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + v1
+            Vrem = Vrez
             ' With a 2-way loss of 3.5, zsMax(2) of 1.2, a final loss of 7 and v1 of 0.5, this
             ' branch is 3.5 + 3.5 + 1.2 + 7 + 1 = 16.2.
-            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
-            If Vrem < duh Then
-                Vrem = duh
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
+            If Vrem < Vrez Then
+                Vrem = Vrez
             End If
-            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
-            If Vrem < duh Then
-                Vrem = duh
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
+            If Vrem < Vrez Then
+                Vrem = Vrez
             End If
             zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
             zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
@@ -136,18 +136,18 @@ Partial Public Class Form1
             zpRez(2, 0) = Vrem
 
         End If
-        If qw = 3 Then
-            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
-            Vrem = duh
+        If Skhema = 3 Then
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
+            Vrem = Vrez
 
-            duh = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
-            If Vrem < duh Then
-                Vrem = duh
+            Vrez = PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + v1
+            If Vrem < Vrez Then
+                Vrem = Vrez
             End If
 
-            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
-            If Vrem < duh Then
-                Vrem = duh
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + 2 * v1
+            If Vrem < Vrez Then
+                Vrem = Vrez
             End If
             zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
             zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
@@ -162,16 +162,16 @@ Partial Public Class Form1
             zp(2, 0) = 2
             zpRez(2, 0) = Vrem
         End If
-        If qw = 4 Then
-            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
-            Vrem = duh
-            duh = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
-            If Vrem < duh Then
-                Vrem = duh
+        If Skhema = 4 Then
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(1) + PoteriSplittera(Len(TextBox11.Text)) + 2 * v1
+            Vrem = Vrez
+            Vrez = PoteriSplittera(2) + PoteriSplittera(2) + zsMax(2) + PoteriSplittera(Len(TextBox14.Text)) + 2 * v1
+            If Vrem < Vrez Then
+                Vrem = Vrez
             End If
-            duh = PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
-            If Vrem < duh Then
-                Vrem = duh
+            Vrez = PoteriSplittera(2) + zsMax(3) + PoteriSplittera(Len(TextBox15.Text)) + v1
+            If Vrem < Vrez Then
+                Vrem = Vrez
             End If
             zpRez(4, 0) = PoteriSplittera(Len(TextBox11.Text))
             zpRez(4, 1) = PoteriSplittera(Len(TextBox14.Text))
