@@ -6,38 +6,36 @@ Partial Public Class Form1
     ''' Val reads an empty part as 0, so "" gives 0, ".5" 0.5 and "5." 5. Besides returning the
     ''' value, it stores it in v2.
     ''' </summary>
-    Public Function TextVChislo(ByVal qw As String)
-        Dim text3, Schet, Shch, znak, dts As [Decimal]
+    Public Function TextVChislo(ByVal Tekst As String)
+        Dim Schet, Tsel, drob, dts As [Decimal]
         Dim ss As String = ""
         Schet = 0
-        Shch = 0
-        znak = 0
+        Tsel = 0
+        drob = 0
         dts = 1
-        While (Schet < Len(qw))
+        While (Schet < Len(Tekst))
             Schet = Schet + 1
-            If (Mid(qw, Schet, 1) <> "."c) Then
-                ss = ss & Mid(qw, Schet, 1)
+            If (Mid(Tekst, Schet, 1) <> "."c) Then
+                ss = ss & Mid(Tekst, Schet, 1)
             Else
-                Shch = Val(ss)
+                Tsel = Val(ss)
                 ss = ""
-                While (Schet < Len(qw))
+                While (Schet < Len(Tekst))
                     Schet = Schet + 1
                     ' Each fractional character scales by ten, so leading zeros survive. For
-                    ' "1.05", ss is "05", Int gives 5 and dts is 100, so the value is 1 + 5/100 =
+                    ' "1.05", ss is "05", Val gives 5 and dts is 100, so the value is 1 + 5/100 =
                     ' 1.05.
                     dts = dts * 10
-                    ss = ss & Mid(qw, Schet, 1)
+                    ss = ss & Mid(Tekst, Schet, 1)
                 End While
             End If
         End While
-        znak = Val(ss)
-        ' For "12.34", Shch is 12, znak is 34 and dts is 100, giving 12.34. Without a dot, dts
+        drob = Val(ss)
+        ' For "12.34", Tsel is 12, drob is 34 and dts is 100, giving 12.34. Without a dot, dts
         ' stays 1 and the whole text is the integer. For "-1.5" the fraction takes the sign too.
-        If Mid(qw, 1, 1) = "-" AndAlso dts > 1 Then znak = -znak
-        znak = Shch + (znak / dts)
-        v2 = znak
-        text3 = v2
-        Return text3
+        If Mid(Tekst, 1, 1) = "-" AndAlso dts > 1 Then drob = -drob
+        v2 = Tsel + (drob / dts)
+        Return v2
     End Function
     ''' <summary>
     ''' True when the box is empty or holds digits with at most one ".", as the hand parsers read
