@@ -1,5 +1,5 @@
 Partial Public Class Form1
-    Public v2 As [Decimal]
+    Public v2 As Decimal
     ''' <summary>
     ''' Parses text such as "12.34" by hand, using only "." as the decimal separator. The integer
     ''' part is taken before the first dot, and every later character counts as a fractional digit.
@@ -7,7 +7,7 @@ Partial Public Class Form1
     ''' value, it stores it in v2.
     ''' </summary>
     Public Function TextVChislo(ByVal Tekst As String)
-        Dim Schet, Tsel, drob, dts As [Decimal]
+        Dim Schet, Tsel, drob, dts As Decimal
         Dim ss As String = ""
         Schet = 0
         Tsel = 0
@@ -49,7 +49,7 @@ Partial Public Class Form1
     End Function
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim sb As Integer
-        sb = CInt(MsgBox("Вы уверены, что хотите выйти?", vbQuestion + vbYesNo))
+        sb = MsgBox("Вы уверены, что хотите выйти?", vbQuestion + vbYesNo)
         ' End stops the program at once, so FormClosing handlers and the normal form shutdown do
         ' not run.
         If (sb = vbYes) Then
@@ -61,8 +61,8 @@ Partial Public Class Form1
     ''' added or removed, the v1 multiplier must change with it. x1..x5 index Gruppu and zsMax
     ''' directly, and the zp column is the index minus one.
     ''' </summary>
-    Public Function Formula51(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim Vrez As [Decimal] = 0
+    Public Function Formula51(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal)
+        Dim Vrez As Decimal = 0
         Vrez = PoteriSplittera(5) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + v1
         ' Vrem is seeded from the first branch rather than zero, so the maximum is right even if
         ' every total is negative. It is a shared field that keeps the result after the call.
@@ -100,8 +100,8 @@ Partial Public Class Form1
         zp(2, 0) = 5
         Return Vrem
     End Function
-    Public Function Formula52(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim Vrez As [Decimal] = 0
+    Public Function Formula52(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal)
+        Dim Vrez As Decimal = 0
         Vrez = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
         Vrem = Vrez
         Vrez = PoteriSplittera(2) + PoteriSplittera(4) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
@@ -141,8 +141,8 @@ Partial Public Class Form1
         zp(1, 0) = 2
         Return Vrem
     End Function
-    Public Function Formula53(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim Vrez As [Decimal] = 0
+    Public Function Formula53(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal)
+        Dim Vrez As Decimal = 0
         Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
         Vrem = Vrez
         Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(3) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
@@ -186,8 +186,8 @@ Partial Public Class Form1
         zp(0, 0) = 2
         Return Vrem
     End Function
-    Public Function Formula54(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim Vrez As [Decimal] = 0
+    Public Function Formula54(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal)
+        Dim Vrez As Decimal = 0
         Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 4 * v1
         Vrem = Vrez
         Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 4 * v1
@@ -238,8 +238,8 @@ Partial Public Class Form1
     ''' <summary>
     ''' The tree is a 1x3 root; one port feeds a 1x3 to x1, x2, x3, and x4, x5 hang on the root.
     ''' </summary>
-    Public Function Formula55(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim Vrez As [Decimal] = 0
+    Public Function Formula55(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal)
+        Dim Vrez As Decimal = 0
         Vrez = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
         Vrem = Vrez
         Vrez = PoteriSplittera(3) + PoteriSplittera(3) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
@@ -281,8 +281,8 @@ Partial Public Class Form1
     ''' The tree is a 1x3 root; two ports feed a 1x2 each, to x1, x2 and to x3, x4, and x5 hangs on
     ''' the root.
     ''' </summary>
-    Public Function Formula56(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim Vrez As [Decimal] = 0
+    Public Function Formula56(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal)
+        Dim Vrez As Decimal = 0
         Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 2 * v1
         Vrem = Vrez
         Vrez = PoteriSplittera(3) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 2 * v1
@@ -324,8 +324,8 @@ Partial Public Class Form1
     ''' The tree is a 1x2 root; one port feeds a 1x2 whose two ports feed a 1x2 each, to x1, x2 and
     ''' to x3, x4, and x5 hangs on the root.
     ''' </summary>
-    Public Function Formula57(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim Vrez As [Decimal] = 0
+    Public Function Formula57(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal)
+        Dim Vrez As Decimal = 0
         Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
         Vrem = Vrez
         Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
@@ -372,8 +372,8 @@ Partial Public Class Form1
     ''' The tree is a 1x2 root; one port feeds a 1x2 that feeds a 1x2 to x1, x2 and x3 directly, and
     ''' the other port feeds a 1x2 to x4, x5.
     ''' </summary>
-    Public Function Formula58(ByVal x1 As [Decimal], ByVal x2 As [Decimal], ByVal x3 As [Decimal], ByVal x4 As [Decimal], ByVal x5 As [Decimal])
-        Dim Vrez As [Decimal] = 0
+    Public Function Formula58(ByVal x1 As Decimal, ByVal x2 As Decimal, ByVal x3 As Decimal, ByVal x4 As Decimal, ByVal x5 As Decimal)
+        Dim Vrez As Decimal = 0
         Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x1) + PoteriSplittera(Len(Gruppu(x1))) + 3 * v1
         Vrem = Vrez
         Vrez = PoteriSplittera(2) + PoteriSplittera(2) + PoteriSplittera(2) + zsMax(x2) + PoteriSplittera(Len(Gruppu(x2))) + 3 * v1
