@@ -387,9 +387,8 @@ Partial Public Class Form1
                     Svobodnue(l) = 0
                     zx(l) = Math.Abs(z(i, 0) - z(l, 0))
                 Else
-                    Dim g, p0 As Integer
+                    Dim g As Integer
                     g = 0
-                    p0 = 0
                     gruppa1 = ""
                     ' The reading belongs to an earlier group and moves only if it is strictly
                     ' closer to this seed. Example with tolerance 0.5 and readings 10, 10.4, 10.7:
@@ -466,7 +465,7 @@ Partial Public Class Form1
                     Svobodnue(l) = 0
                     zx(l) = Math.Abs(z(i, 0) - z(l, 0))
                 Else
-                    Dim g, p0 As Integer
+                    Dim g As Integer
                     g = 0
                     gruppa1 = ""
                     gruppa2 = ""
@@ -560,7 +559,7 @@ Partial Public Class Form1
                     Svobodnue(l) = 0
                     zx(l) = Math.Abs(z(i, 0) - z(l, 0))
                 Else
-                    Dim g, p0 As Integer
+                    Dim g As Integer
                     g = 0
                     gruppa1 = ""
                     gruppa2 = ""
@@ -668,7 +667,7 @@ Partial Public Class Form1
                     If z(l, 0) > zsMax(5) Then zsMax(5) = z(l, 0) : TextBox25.Text = zsMax(5)
                     Svobodnue(l) = 0
                 Else
-                    Dim g, p0 As Integer
+                    Dim g As Integer
                     g = 0
                     gruppa1 = ""
                     gruppa2 = ""
