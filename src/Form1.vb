@@ -201,14 +201,14 @@ Partial Public Class Form1
         Gruppu(3) = TextBox15.Text
         Gruppu(4) = TextBox16.Text
         Gruppu(5) = TextBox17.Text
-        ' An empty delay field is set to "0" here, before Button3_Click runs at the end of this
+        ' An empty tolerance field is set to "0" here, before Button3_Click runs at the end of this
         ' method.
         If TextBox20.Text = "" Then
             TextBox20.Text = "0"
         End If
         Vrem = 0
-        ' The matrix displays are emptied at the start of each click and are not refilled in this
-        ' method.
+        ' The matrix displays are emptied at the start of each click, and Button3_Click fills them
+        ' again at the end.
         TextBox12.Text = ""
         TextBox19.Text = ""
         zpRezult = 0
